@@ -1,0 +1,48 @@
+using System;
+using System.Reflection;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace welrelix.scpax.interop
+{
+    /// <summary>
+    /// Event hookup depends on the exact type name in ComSourceInterfaces. Renaming the namespace
+    /// or IPTxShComboEvents silently breaks it.
+    /// </summary>
+    [ComImport]
+    [ClassInterface(ClassInterfaceType.None)]
+    [Guid("C8E24C09-E2CA-11D1-81A0-000021559381")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FControl)]
+    [DefaultMember("_ObjectDefault")]
+    [ComSourceInterfaces("welrelix.scpax.interop.IPTxShComboEvents\0\0")]
+    public class DorraFenShComboClass : IPTxShCombo, DorraFenShCombo, IPTxShComboEvents_Event
+    {
+        /// <summary>
+        /// DispId -552 is the standard ActiveX about-box member.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-552)]
+        public virtual extern void AboutBox();
+
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        public virtual extern void Synchronize([In] bool aApplyToGroup);
+
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(5)]
+        public virtual extern void Refresh();
+
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(6)]
+        public virtual extern void GoUp([In] int aLevels);
+
+        /// <summary>
+        /// Items is a method here rather than a property, so it needs parentheses at every call
+        /// site.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(7)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern IPTxShComboItems Items();
+    }
+}

@@ -1,0 +1,20 @@
+using System;
+using System.Reflection;
+using System.Runtime.CompilerServices;
+using System.Runtime.InteropServices;
+
+namespace welrelix.scpax.interop
+{
+    [ComImport]
+    [Guid("C8E24C24-E2CA-11D1-81A0-000021559381")]
+    [TypeLibType(0x10d0)]
+    [DefaultMember("_ObjectDefault")]
+    public interface IPTxGroup
+    {
+        /// <summary>
+        /// DispId -552 is the standard DISPID_ABOUTBOX that ActiveX controls use.
+        /// </summary>
+        [DispId(-552)]
+        void AboutBox();
+    }
+}
