@@ -23,5 +23,10 @@ namespace welrelix.scpax.interop
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(-552)]
         public virtual extern void AboutBox();
+        public virtual extern event IPTxGroupEvents_OnClickEventHandler OnClick;
+        public virtual extern event IPTxGroupEvents_OnDblClickEventHandler OnDblClick;
+        public virtual extern event IPTxGroupEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event IPTxGroupEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event IPTxGroupEvents_OnMouseUpEventHandler OnMouseUp;
     }
 }

@@ -44,5 +44,19 @@ namespace welrelix.scpax.interop
         [DispId(7)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern IPTxShComboItems Items();
+        public virtual extern event IPTxShComboEvents_OnClickEventHandler OnClick;
+        public virtual extern event IPTxShComboEvents_OnDblClickEventHandler OnDblClick;
+        public virtual extern event IPTxShComboEvents_OnKeyDownEventHandler OnKeyDown;
+        public virtual extern event IPTxShComboEvents_OnKeyUpEventHandler OnKeyUp;
+        public virtual extern event IPTxShComboEvents_OnKeyPressEventHandler OnKeyPress;
+        public virtual extern event IPTxShComboEvents_OnMouseDownEventHandler OnMouseDown;
+        public virtual extern event IPTxShComboEvents_OnMouseMoveEventHandler OnMouseMove;
+        public virtual extern event IPTxShComboEvents_OnMouseUpEventHandler OnMouseUp;
+        public virtual extern event IPTxShComboEvents_OnAfterSelChangeEventHandler OnAfterSelChange;
+        public virtual extern event IPTxShComboEvents_OnDeleteItemEventHandler OnDeleteItem;
+        public virtual extern event IPTxShComboEvents_OnCloseUpEventHandler OnCloseUp;
+        public virtual extern event IPTxShComboEvents_OnSelEndOkEventHandler OnSelEndOk;
+        public virtual extern event IPTxShComboEvents_OnSelEndCancelEventHandler OnSelEndCancel;
+        public virtual extern event IPTxShComboEvents_OnBeforeAddItemEventHandler OnBeforeAddItem;
     }
 }

@@ -24,5 +24,8 @@ namespace welrelix.scpax.interop
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1)]
         public virtual extern bool Show();
+        public virtual extern event IPTxShFolderBrowseDlgEvents_OnFormShowEventHandler OnFormShow;
+        public virtual extern event IPTxShFolderBrowseDlgEvents_OnFormCloseEventHandler OnFormClose;
+        public virtual extern event IPTxShFolderBrowseDlgEvents_OnSelectionChangedEventHandler OnSelectionChanged;
     }
 }

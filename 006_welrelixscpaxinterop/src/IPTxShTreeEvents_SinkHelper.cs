@@ -216,11 +216,12 @@ namespace welrelix.scpax.interop
 		}
 
 		/// <summary>
-		/// When no handler is attached, the flag goes back to the control exactly as it arrived.
-		/// The same holds for every ref argument in this class.
+		/// When no handler is attached, an out flag goes back as false, and every ref argument
+		/// in this class goes back to the control exactly as it arrived.
 		/// </summary>
-		public void OnBeforeSelChange(IPTxShTreeNode a, ref bool b)
+		public void OnBeforeSelChange(IPTxShTreeNode a, out bool b)
 		{
+			b = false;
 			if (m_OnBeforeSelChangeDelegate != null)
 			{
 				// The handler takes this flag as out, so it must assign it and cannot read the
@@ -248,8 +249,9 @@ namespace welrelix.scpax.interop
 			}
 		}
 
-		public void OnBeforeAddItem(IPTxShTreeNode a, ref bool b)
+		public void OnBeforeAddItem(IPTxShTreeNode a, out bool b)
 		{
+			b = false;
 			if (m_OnBeforeAddItemDelegate != null)
 			{
 				m_OnBeforeAddItemDelegate(a, out b);
@@ -355,8 +357,9 @@ namespace welrelix.scpax.interop
 			}
 		}
 
-		public void OnBeforeExpand(IPTxShTreeNode a, ref bool b)
+		public void OnBeforeExpand(IPTxShTreeNode a, out bool b)
 		{
+			b = false;
 			if (m_OnBeforeExpandDelegate != null)
 			{
 				m_OnBeforeExpandDelegate(a, out b);
@@ -373,8 +376,9 @@ namespace welrelix.scpax.interop
 			}
 		}
 
-		public void OnBeforeCollapse(IPTxShTreeNode a, ref bool b)
+		public void OnBeforeCollapse(IPTxShTreeNode a, out bool b)
 		{
+			b = false;
 			if (m_OnBeforeCollapseDelegate != null)
 			{
 				m_OnBeforeCollapseDelegate(a, out b);
@@ -382,8 +386,9 @@ namespace welrelix.scpax.interop
 			}
 		}
 
-		public void OnAfterLabelEdit(IPTxShTreeNode a, ref bool b, ref string c)
+		public void OnAfterLabelEdit(IPTxShTreeNode a, out bool b, ref string c)
 		{
+			b = false;
 			if (m_OnAfterLabelEditDelegate != null)
 			{
 				// The flag goes to the handler as out, so the handler must set it, while the label
@@ -393,8 +398,9 @@ namespace welrelix.scpax.interop
 			}
 		}
 
-		public void OnBeforeLabelEdit(IPTxShTreeNode a, ref bool b)
+		public void OnBeforeLabelEdit(IPTxShTreeNode a, out bool b)
 		{
+			b = false;
 			if (m_OnBeforeLabelEditDelegate != null)
 			{
 				m_OnBeforeLabelEditDelegate(a, out b);

@@ -40,6 +40,38 @@ namespace welrelix.scpax.interop
 		public virtual extern IPTxShHitTestInfo HitTestInfo([In] float x, [In] float y);
 		[DispId(41), MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern IPTxShListItem AddCustomItem([In, MarshalAs(UnmanagedType.BStr)] string aCaption, [In] int AIconIndex);
+		public virtual extern event IPTxShListEvents_OnBeforeAddItemEventHandler OnBeforeAddItem;
+		public virtual extern event IPTxShListEvents_OnAfterAddItemEventHandler OnAfterAddItem;
+		public virtual extern event IPTxShListEvents_OnClickEventHandler OnClick;
+		public virtual extern event IPTxShListEvents_OnDblClickEventHandler OnDblClick;
+		public virtual extern event IPTxShListEvents_OnKeyDownEventHandler OnKeyDown;
+		public virtual extern event IPTxShListEvents_OnKeyUpEventHandler OnKeyUp;
+		public virtual extern event IPTxShListEvents_OnKeyPressEventHandler OnKeyPress;
+		public virtual extern event IPTxShListEvents_OnBeforeLabelEditEventHandler OnBeforeLabelEdit;
+		public virtual extern event IPTxShListEvents_OnAfterLabelEditEventHandler OnAfterLabelEdit;
+		public virtual extern event IPTxShListEvents_OnMouseDownEventHandler OnMouseDown;
+		public virtual extern event IPTxShListEvents_OnMouseMoveEventHandler OnMouseMove;
+		public virtual extern event IPTxShListEvents_OnMouseUpEventHandler OnMouseUp;
+		public virtual extern event IPTxShListEvents_OnDeleteItemEventHandler OnDeleteItem;
+		public virtual extern event IPTxShListEvents_OnPopupHintEventHandler OnPopupHint;
+		public virtual extern event IPTxShListEvents_OnFolderChangedEventHandler OnFolderChanged;
+		public virtual extern event IPTxShListEvents_OnBeforeSelectionChangeEventHandler OnBeforeSelectionChange;
+		public virtual extern event IPTxShListEvents_OnAfterSelectionChangeEventHandler OnAfterSelectionChange;
+		public virtual extern event IPTxShListEvents_OnBeforeStateChangeEventHandler OnBeforeStateChange;
+		public virtual extern event IPTxShListEvents_OnAfterStateChangeEventHandler OnAfterStateChange;
+		public virtual extern event IPTxShListEvents_OnBeforeOpenEventHandler OnBeforeOpen;
+		public virtual extern event IPTxShListEvents_OnBeforeFillEventHandler OnBeforeFill;
+		public virtual extern event IPTxShListEvents_OnAfterFillEventHandler OnAfterFill;
+		public virtual extern event IPTxShListEvents_OnBeforeShellMenuPopupEventHandler OnBeforeShellMenuPopup;
+		public virtual extern event IPTxShListEvents_OnAfterShellMenuSelectionEventHandler OnAfterShellMenuSelection;
+		public virtual extern event IPTxShListEvents_OnItemContextMenuEventHandler OnItemContextMenu;
+		public virtual extern event IPTxShListEvents_OnOleDragOverEventHandler OnOleDragOver;
+		public virtual extern event IPTxShListEvents_OnOleDragDropEventHandler OnOleDragDrop;
+		public virtual extern event IPTxShListEvents_OnOleStartDragEventHandler OnOleStartDrag;
+		public virtual extern event IPTxShListEvents_OnOleGiveFeedbackEventHandler OnOleGiveFeedback;
+		public virtual extern event IPTxShListEvents_OnOleCompleteDragEventHandler OnOleCompleteDrag;
+		public virtual extern event IPTxShListEvents_OnBeforeCheckEventHandler OnBeforeCheck;
+		public virtual extern event IPTxShListEvents_OnAfterCheckEventHandler OnAfterCheck;
 	}
 
 	[ComImport, ComSourceInterfaces("welrelix.scpax.interop.IPTxShOpenSaveDlgEvents\0\0"), DefaultMember("_ObjectDefault"), Guid("C8E24C0A-E2CA-11D1-81A0-000021559381"), TypeLibType(TypeLibTypeFlags.FControl | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None),]
@@ -51,6 +83,12 @@ namespace welrelix.scpax.interop
 		public virtual extern bool ShowOpen();
 		[DispId(2), MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern bool ShowSave();
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnFormShowEventHandler OnFormShow;
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnFormCloseEventHandler OnFormClose;
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnFolderChangedEventHandler OnFolderChanged;
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnSelectionChangedEventHandler OnSelectionChanged;
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnTypeChangedEventHandler OnTypeChanged;
+		public virtual extern event IPTxShOpenSaveDlgEvents_OnHelpEventHandler OnHelp;
 	}
 
 	[ComImport, ComSourceInterfaces("welrelix.scpax.interop.IPTxShTreeEvents\0\0"), DefaultMember("_ObjectDefault"), TypeLibType(TypeLibTypeFlags.FControl | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FCanCreate), Guid("C8E24C07-E2CA-11D1-81A0-000021559381"), ClassInterface(ClassInterfaceType.None)]
@@ -82,6 +120,37 @@ namespace welrelix.scpax.interop
 		public virtual extern IPTxShTreeNode AddCustomChildFirstNode([In, MarshalAs(UnmanagedType.Interface)] IPTxShTreeNode aParentNode, [MarshalAs(UnmanagedType.BStr), In] string aCaption, [In] int aClosedImageIndex, [In] int aOpenImageIndex);
 		[DispId(12), MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void Synchronize([In] bool aApplyToGroup);
+		public virtual extern event IPTxShTreeEvents_OnBeforeLabelEditEventHandler OnBeforeLabelEdit;
+		public virtual extern event IPTxShTreeEvents_OnAfterLabelEditEventHandler OnAfterLabelEdit;
+		public virtual extern event IPTxShTreeEvents_OnBeforeCollapseEventHandler OnBeforeCollapse;
+		public virtual extern event IPTxShTreeEvents_OnAfterCollapseEventHandler OnAfterCollapse;
+		public virtual extern event IPTxShTreeEvents_OnBeforeExpandEventHandler OnBeforeExpand;
+		public virtual extern event IPTxShTreeEvents_OnAfterExpandEventHandler OnAfterExpand;
+		public virtual extern event IPTxShTreeEvents_OnDeleteNodeEventHandler OnDeleteNode;
+		public virtual extern event IPTxShTreeEvents_OnKeyDownEventHandler OnKeyDown;
+		public virtual extern event IPTxShTreeEvents_OnKeyUpEventHandler OnKeyUp;
+		public virtual extern event IPTxShTreeEvents_OnKeyPressEventHandler OnKeyPress;
+		public virtual extern event IPTxShTreeEvents_OnMouseDownEventHandler OnMouseDown;
+		public virtual extern event IPTxShTreeEvents_OnMouseMoveEventHandler OnMouseMove;
+		public virtual extern event IPTxShTreeEvents_OnMouseUpEventHandler OnMouseUp;
+		public virtual extern event IPTxShTreeEvents_OnClickEventHandler OnClick;
+		public virtual extern event IPTxShTreeEvents_OnDblClickEventHandler OnDblClick;
+		public virtual extern event IPTxShTreeEvents_OnBeforeAddItemEventHandler OnBeforeAddItem;
+		public virtual extern event IPTxShTreeEvents_OnAfterAddItemEventHandler OnAfterAddItem;
+		public virtual extern event IPTxShTreeEvents_OnPopupHintEventHandler OnPopupHint;
+		public virtual extern event IPTxShTreeEvents_OnBeforeSelChangeEventHandler OnBeforeSelChange;
+		public virtual extern event IPTxShTreeEvents_OnAfterSelChangeEventHandler OnAfterSelChange;
+		public virtual extern event IPTxShTreeEvents_OnBeforeFillEventHandler OnBeforeFill;
+		public virtual extern event IPTxShTreeEvents_OnAfterFillEventHandler OnAfterFill;
+		public virtual extern event IPTxShTreeEvents_OnBeforeShellMenuPopupEventHandler OnBeforeShellMenuPopup;
+		public virtual extern event IPTxShTreeEvents_OnAfterShellMenuSelectionEventHandler OnAfterShellMenuSelection;
+		public virtual extern event IPTxShTreeEvents_OnNodeContextMenuEventHandler OnNodeContextMenu;
+		public virtual extern event IPTxShTreeEvents_OnOleDragOverEventHandler OnOleDragOver;
+		public virtual extern event IPTxShTreeEvents_OnOleDragDropEventHandler OnOleDragDrop;
+		public virtual extern event IPTxShTreeEvents_OnOleStartDragEventHandler OnOleStartDrag;
+		public virtual extern event IPTxShTreeEvents_OnOleGiveFeedbackEventHandler OnOleGiveFeedback;
+		public virtual extern event IPTxShTreeEvents_OnOleCompleteDragEventHandler OnOleCompleteDrag;
+		public virtual extern event IPTxShTreeEvents_OnAfterCheckEventHandler OnAfterCheck;
 	}
 
 	/// <summary>

@@ -1,0 +1,177 @@
+// Stand-in for System.Windows.Forms.AxHost. There is no COM on this machine, and Mono's AxHost
+// cannot host an ActiveX control, so the wrappers of 014 bind to this class instead (it lives in
+// their own namespace). It hosts the stubs class whose Guid is the wrapper's CLSID.
+using System;
+using System.ComponentModel;
+using System.Drawing;
+using System.Linq;
+using System.Reflection;
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+
+namespace welrelix.scpax
+{
+    public abstract class AxHost : Control, ISupportInitialize
+    {
+        private readonly Guid clsid;
+        private object ocx;
+        private AboutBoxDelegate aboutBoxDelegate;
+
+        protected AxHost(string clsid)
+        {
+            this.clsid = new Guid(clsid);
+        }
+
+        [Browsable(false)]
+        public ContainerControl ContainingControl { get; set; }
+
+        [Browsable(false)]
+        public System.Windows.Forms.AxHost.State OcxState { get; set; }
+
+        /// <summary>The hosted control's focus; the host itself never keeps it.</summary>
+        public new bool Focused
+        {
+            get { return ocx is Control control ? control.Focused : base.Focused; }
+        }
+
+        public void BeginInit() { }
+
+        public void EndInit() { }
+
+        public object GetOcx()
+        {
+            return ocx;
+        }
+
+        public void ShowAboutBox()
+        {
+            aboutBoxDelegate?.Invoke();
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            if (ocx != null) return;
+            Type type = typeof(AxHost).Assembly.GetTypes().First(t => !t.IsImport && t.IsClass && t.GUID == clsid && t.IsDefined(typeof(GuidAttribute), false));
+            ocx = Activator.CreateInstance(type);
+            if (ocx is Control control)
+            {
+                control.Dock = DockStyle.Fill;
+                Controls.Add(control);
+            }
+            AttachInterfaces();
+            CreateSink();
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && ocx != null)
+            {
+                DetachSink();
+                ocx = null;
+            }
+            base.Dispose(disposing);
+        }
+
+        protected virtual void AttachInterfaces() { }
+
+        protected virtual void CreateSink() { }
+
+        protected virtual void DetachSink() { }
+
+        protected bool PropsValid()
+        {
+            return ocx != null;
+        }
+
+        protected void SetAboutBoxDelegate(AboutBoxDelegate d)
+        {
+            aboutBoxDelegate = d;
+        }
+
+        protected static Color GetColorFromOleColor(uint color)
+        {
+            return ColorTranslator.FromOle((int)color);
+        }
+
+        protected static uint GetOleColorFromColor(Color color)
+        {
+            return (uint)ColorTranslator.ToOle(color);
+        }
+
+        protected static Font GetFontFromIFont(object font)
+        {
+            stdole.Font f = font as stdole.Font;
+            if (f == null) return null;
+            FontStyle style = (f.Bold ? FontStyle.Bold : 0) | (f.Italic ? FontStyle.Italic : 0) | (f.Underline ? FontStyle.Underline : 0) | (f.Strikethrough ? FontStyle.Strikeout : 0);
+            return new Font(f.Name, (float)f.Size, style);
+        }
+
+        protected static object GetIFontFromFont(Font font)
+        {
+            throw new NotSupportedException("There are no OLE fonts on this machine.");
+        }
+
+        public delegate void AboutBoxDelegate();
+
+        public enum ActiveXInvokeKind
+        {
+            MethodInvoke,
+            PropertyGet,
+            PropertySet
+        }
+
+        [AttributeUsage(AttributeTargets.Class, Inherited = false)]
+        public sealed class ClsidAttribute : Attribute
+        {
+            public ClsidAttribute(string clsid)
+            {
+                Value = clsid;
+            }
+
+            public string Value { get; }
+        }
+
+        public class InvalidActiveXStateException : Exception
+        {
+            public InvalidActiveXStateException(string name, ActiveXInvokeKind kind)
+                : base(kind + " of " + name + " needs the control to be created first.")
+            {
+            }
+        }
+
+        /// <summary>
+        /// Joins each method of the event interface on the sink to the source's .NET event of
+        /// the same name, which the source declares through its coclass's _Event interface.
+        /// </summary>
+        public class ConnectionPointCookie
+        {
+            private readonly object source;
+            private readonly EventInfo[] events;
+            private readonly Delegate[] handlers;
+
+            public ConnectionPointCookie(object source, object sink, Type eventInterface)
+            {
+                Type events = source.GetType().GetInterfaces().First(i => i.FullName == eventInterface.FullName + "_Event");
+                InterfaceMapping map = sink.GetType().GetInterfaceMap(eventInterface);
+                this.source = source;
+                this.events = events.GetEvents();
+                handlers = new Delegate[this.events.Length];
+                for (int i = 0; i < this.events.Length; i++)
+                {
+                    MethodInfo method = map.TargetMethods[Array.FindIndex(map.InterfaceMethods, m => m.Name == this.events[i].Name)];
+                    handlers[i] = Delegate.CreateDelegate(this.events[i].EventHandlerType, sink, method);
+                    this.events[i].AddEventHandler(source, handlers[i]);
+                }
+            }
+
+            public void Disconnect()
+            {
+                for (int i = 0; i < events.Length; i++)
+                {
+                    events[i].RemoveEventHandler(source, handlers[i]);
+                }
+            }
+        }
+    }
+}
