@@ -58,5 +58,23 @@ namespace welrelix.scpax.interop
         public virtual extern event IPTxShComboEvents_OnSelEndOkEventHandler OnSelEndOk;
         public virtual extern event IPTxShComboEvents_OnSelEndCancelEventHandler OnSelEndCancel;
         public virtual extern event IPTxShComboEvents_OnBeforeAddItemEventHandler OnBeforeAddItem;
+        [global::System.Runtime.InteropServices.DispIdAttribute(-501)] public virtual extern uint BackColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-513)] public virtual extern uint ForeColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)] public virtual extern bool Enabled { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)] public virtual extern bool Visible { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-512)] public virtual extern stdole.StdFont Font { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-515)] public virtual extern int hWnd { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] public virtual extern float IndentSize { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(10)] public virtual extern welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(11)] public virtual extern welrelix.scpax.interop.DorraFenShTree ShTree { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(8)] public virtual extern int SelectedIndex { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(9)] public virtual extern welrelix.scpax.interop.IPTxShComboItem SelectedItem { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(17)] public virtual extern welrelix.scpax.interop.IPTxShFolder SelectedFolder { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(13)] public virtual extern int DropDownLines { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(12)] public virtual extern object _IUnk { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(14)] public virtual extern bool VirtualFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(15)] public virtual extern bool IncludeNonFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(16)] public virtual extern bool AutoDropDownLines { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(0)] public virtual extern object _ObjectDefault { get; }
     }
 }

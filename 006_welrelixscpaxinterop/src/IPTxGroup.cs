@@ -16,5 +16,6 @@ namespace welrelix.scpax.interop
         /// </summary>
         [DispId(-552)]
         void AboutBox();
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)] welrelix.scpax.interop.TPTxFrameStyle FrameStyle { get; set; }
     }
 }

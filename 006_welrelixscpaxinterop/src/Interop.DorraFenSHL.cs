@@ -64,6 +64,18 @@ namespace welrelix.scpax.interop
         [DispIdAttribute(41)]
         [return: MarshalAs(UnmanagedType.Interface)]
         IPTxShListItem AddCustomItem([InAttribute()] [MarshalAs(UnmanagedType.BStr)] string aCaption, [InAttribute()] int AIconIndex);
+        [global::System.Runtime.InteropServices.DispIdAttribute(4)] welrelix.scpax.interop.IPTxShListItems Items { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(5)] string FileFilter { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(6)] bool AutoFill { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(7)] bool DynamicRefresh { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(11)] bool HotTrack { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(12)] bool MultiSelect { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(13)] bool GridLines { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(14)] bool RowSelect { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(15)] bool Checkboxes { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)] welrelix.scpax.interop.IPTxShFolder Folder { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)] welrelix.scpax.interop.TPTxViewStyle ViewStyle { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] welrelix.scpax.interop.IPTxShListItem Selected { get; }
     }
     
     [ComImport()]

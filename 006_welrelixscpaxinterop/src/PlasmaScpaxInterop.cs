@@ -694,6 +694,42 @@ namespace welrelix.scpax.interop {
         [DispId(0x2)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         bool ShowSave();
+        [global::System.Runtime.InteropServices.DispIdAttribute(5)] string FileName { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(6)] string FileTitle { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(7)] welrelix.scpax.interop.IPTxStrings Files { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(8)] string Filter { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(9)] int FilterIndex { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-515)] int hWnd { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(10)] int FormWidth { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(11)] int FormHeight { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(12)] int FormLeft { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(13)] int FormTop { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(14)] int FormWindowState { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(15)] int FormSplitterPos { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(16)] string InitialDir { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(17)] string Title { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(18)] bool AllowMultiSelect { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(19)] bool CreatePrompt { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(20)] bool ExtensionDifferent { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(21)] bool FileMustExist { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(22)] bool HideReadOnly { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(23)] bool NoChangeDir { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(0)] object _ObjectDefault { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(24)] bool NoDereferenceLinks { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(25)] bool NoReadOnlyReturn { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(26)] bool NoValidate { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(27)] bool ReadOnly { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(28)] bool ShowHelp { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(29)] bool AllowTree { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] string DefaultExt { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(30)] bool ShowTree { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(31)] bool OleDrag { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(32)] bool OleDrop { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(33)] bool ShowHidden { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(34)] bool OverwritePrompt { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(35)] int OwnerHWND { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-512)] stdole.StdFont FormFont { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(4)] bool Executing { get; }
     }
 
 }

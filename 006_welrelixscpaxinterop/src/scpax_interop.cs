@@ -72,6 +72,18 @@ namespace welrelix.scpax.interop
 		public virtual extern event IPTxShListEvents_OnOleCompleteDragEventHandler OnOleCompleteDrag;
 		public virtual extern event IPTxShListEvents_OnBeforeCheckEventHandler OnBeforeCheck;
 		public virtual extern event IPTxShListEvents_OnAfterCheckEventHandler OnAfterCheck;
+		[global::System.Runtime.InteropServices.DispIdAttribute(4)] public virtual extern welrelix.scpax.interop.IPTxShListItems Items { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(5)] public virtual extern string FileFilter { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(6)] public virtual extern bool AutoFill { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(7)] public virtual extern bool DynamicRefresh { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(11)] public virtual extern bool HotTrack { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(12)] public virtual extern bool MultiSelect { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(13)] public virtual extern bool GridLines { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(14)] public virtual extern bool RowSelect { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(15)] public virtual extern bool Checkboxes { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(1)] public virtual extern welrelix.scpax.interop.IPTxShFolder Folder { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(2)] public virtual extern welrelix.scpax.interop.TPTxViewStyle ViewStyle { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(3)] public virtual extern welrelix.scpax.interop.IPTxShListItem Selected { get; }
 	}
 
 	[ComImport, ComSourceInterfaces("welrelix.scpax.interop.IPTxShOpenSaveDlgEvents\0\0"), DefaultMember("_ObjectDefault"), Guid("C8E24C0A-E2CA-11D1-81A0-000021559381"), TypeLibType(TypeLibTypeFlags.FControl | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None),]
@@ -89,6 +101,42 @@ namespace welrelix.scpax.interop
 		public virtual extern event IPTxShOpenSaveDlgEvents_OnSelectionChangedEventHandler OnSelectionChanged;
 		public virtual extern event IPTxShOpenSaveDlgEvents_OnTypeChangedEventHandler OnTypeChanged;
 		public virtual extern event IPTxShOpenSaveDlgEvents_OnHelpEventHandler OnHelp;
+		[global::System.Runtime.InteropServices.DispIdAttribute(5)] public virtual extern string FileName { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(6)] public virtual extern string FileTitle { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(7)] public virtual extern welrelix.scpax.interop.IPTxStrings Files { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(8)] public virtual extern string Filter { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(9)] public virtual extern int FilterIndex { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(-515)] public virtual extern int hWnd { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(10)] public virtual extern int FormWidth { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(11)] public virtual extern int FormHeight { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(12)] public virtual extern int FormLeft { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(13)] public virtual extern int FormTop { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(14)] public virtual extern int FormWindowState { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(15)] public virtual extern int FormSplitterPos { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(16)] public virtual extern string InitialDir { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(17)] public virtual extern string Title { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(18)] public virtual extern bool AllowMultiSelect { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(19)] public virtual extern bool CreatePrompt { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(20)] public virtual extern bool ExtensionDifferent { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(21)] public virtual extern bool FileMustExist { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(22)] public virtual extern bool HideReadOnly { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(23)] public virtual extern bool NoChangeDir { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(0)] public virtual extern object _ObjectDefault { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(24)] public virtual extern bool NoDereferenceLinks { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(25)] public virtual extern bool NoReadOnlyReturn { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(26)] public virtual extern bool NoValidate { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(27)] public virtual extern bool ReadOnly { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(28)] public virtual extern bool ShowHelp { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(29)] public virtual extern bool AllowTree { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(3)] public virtual extern string DefaultExt { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(30)] public virtual extern bool ShowTree { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(31)] public virtual extern bool OleDrag { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(32)] public virtual extern bool OleDrop { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(33)] public virtual extern bool ShowHidden { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(34)] public virtual extern bool OverwritePrompt { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(35)] public virtual extern int OwnerHWND { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(-512)] public virtual extern stdole.StdFont FormFont { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(4)] public virtual extern bool Executing { get; }
 	}
 
 	[ComImport, ComSourceInterfaces("welrelix.scpax.interop.IPTxShTreeEvents\0\0"), DefaultMember("_ObjectDefault"), TypeLibType(TypeLibTypeFlags.FControl | TypeLibTypeFlags.FLicensed | TypeLibTypeFlags.FCanCreate), Guid("C8E24C07-E2CA-11D1-81A0-000021559381"), ClassInterface(ClassInterfaceType.None)]
@@ -151,6 +199,12 @@ namespace welrelix.scpax.interop
 		public virtual extern event IPTxShTreeEvents_OnOleGiveFeedbackEventHandler OnOleGiveFeedback;
 		public virtual extern event IPTxShTreeEvents_OnOleCompleteDragEventHandler OnOleCompleteDrag;
 		public virtual extern event IPTxShTreeEvents_OnAfterCheckEventHandler OnAfterCheck;
+		[global::System.Runtime.InteropServices.DispIdAttribute(4)] public virtual extern welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(5)] public virtual extern bool AutoFill { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(6)] public virtual extern bool Checkboxes { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(1)] public virtual extern welrelix.scpax.interop.IPTxShFolder BaseFolder { get; set; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(2)] public virtual extern welrelix.scpax.interop.IPTxShTreeNodes Nodes { get; }
+		[global::System.Runtime.InteropServices.DispIdAttribute(3)] public virtual extern welrelix.scpax.interop.IPTxShTreeNode SelectedNode { get; }
 	}
 
 	/// <summary>

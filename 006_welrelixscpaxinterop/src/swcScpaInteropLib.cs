@@ -90,6 +90,12 @@ namespace welrelix.scpax.interop {
         [System.Runtime.InteropServices.DispIdAttribute(12)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void Synchronize([System.Runtime.InteropServices.InAttribute()] bool aApplyToGroup);
+        [global::System.Runtime.InteropServices.DispIdAttribute(4)] welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(5)] bool AutoFill { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(6)] bool Checkboxes { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)] welrelix.scpax.interop.IPTxShFolder BaseFolder { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)] welrelix.scpax.interop.IPTxShTreeNodes Nodes { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] welrelix.scpax.interop.IPTxShTreeNode SelectedNode { get; }
     }
     
     [System.Runtime.InteropServices.ComImportAttribute()]

@@ -30,6 +30,24 @@ namespace welrelix.scpax.interop {
         [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         IPTxShComboItems Items();
+        [global::System.Runtime.InteropServices.DispIdAttribute(-501)] uint BackColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-513)] uint ForeColor { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)] bool Enabled { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)] bool Visible { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-512)] stdole.StdFont Font { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-515)] int hWnd { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] float IndentSize { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(10)] welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(11)] welrelix.scpax.interop.DorraFenShTree ShTree { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(8)] int SelectedIndex { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(9)] welrelix.scpax.interop.IPTxShComboItem SelectedItem { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(17)] welrelix.scpax.interop.IPTxShFolder SelectedFolder { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(13)] int DropDownLines { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(12)] object _IUnk { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(14)] bool VirtualFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(15)] bool IncludeNonFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(16)] bool AutoDropDownLines { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(0)] object _ObjectDefault { get; }
     }
 
     /// <summary>
@@ -413,6 +431,31 @@ namespace welrelix.scpax.interop {
         [global::System.Runtime.InteropServices.DispIdAttribute(1)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         bool Show();
+        [global::System.Runtime.InteropServices.DispIdAttribute(7)] System.Int32 FormWindowState { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(8)] System.String Title { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(9)] System.Boolean OkEnabled { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(10)] System.String StatusText { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(11)] System.String SelectedPathName { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(12)] IPTxShFolder SelectedFolder { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(13)] IPTxShFolder BaseFolder { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-515)] System.Int32 hWnd { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(14)] System.Boolean CreateDeleteButtons { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(15)] System.Boolean ContextMenus { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(16)] System.Boolean ReadOnly { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(17)] System.Boolean IncludeNonFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(18)] System.Boolean OleDrag { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(19)] System.Boolean OleDrop { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(20)] System.Boolean CreateFolderIcon { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(21)] System.Boolean DeleteFolderIcon { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(22)] System.Boolean VirtualFolders { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(23)] System.Boolean ShowHidden { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(24)] System.Int32 OwnerHWND { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-512)] stdole.StdFont FormFont { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)] System.Boolean Executing { get; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(3)] System.Int32 FormWidth { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(4)] System.Int32 FormHeight { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(5)] System.Int32 FormLeft { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(6)] System.Int32 FormTop { get; set; }
     }
 
     /// <summary>
