@@ -91,12 +91,12 @@ namespace welrelix.scpax
 
         protected static Color GetColorFromOleColor(uint color)
         {
-            return ColorTranslator.FromOle((int)color);
+            return OleColor.ToColor(color);
         }
 
         protected static uint GetOleColorFromColor(Color color)
         {
-            return (uint)ColorTranslator.ToOle(color);
+            return OleColor.FromColor(color);
         }
 
         protected static Font GetFontFromIFont(object font)

@@ -29,5 +29,6 @@ namespace welrelix.scpax.interop
         public virtual extern event IPTxGroupEvents_OnMouseMoveEventHandler OnMouseMove;
         public virtual extern event IPTxGroupEvents_OnMouseUpEventHandler OnMouseUp;
         [global::System.Runtime.InteropServices.DispIdAttribute(1)] public virtual extern welrelix.scpax.interop.TPTxFrameStyle FrameStyle { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-501)] public virtual extern uint BackColor { get; set; }
     }
 }

@@ -17,5 +17,6 @@ namespace welrelix.scpax.interop
         [DispId(-552)]
         void AboutBox();
         [global::System.Runtime.InteropServices.DispIdAttribute(1)] welrelix.scpax.interop.TPTxFrameStyle FrameStyle { get; set; }
+        [global::System.Runtime.InteropServices.DispIdAttribute(-501)] uint BackColor { get; set; }
     }
 }

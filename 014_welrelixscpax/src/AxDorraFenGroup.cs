@@ -29,6 +29,26 @@ namespace welrelix.scpax {
             this.SetAboutBoxDelegate(new AboutBoxDelegate(AboutBox));
         }
         
+        [ComAliasName("System.UInt32")]
+        [DispId(-501)]
+        [Browsable(true)]
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public override System.Drawing.Color BackColor {
+            get {
+                if (((this.ocx != null) 
+                            && this.PropsValid())) {
+                    return GetColorFromOleColor(this.ocx.BackColor);
+                }
+                return base.BackColor;
+            }
+            set {
+                base.BackColor = value;
+                if ((this.ocx != null)) {
+                    this.ocx.BackColor = GetOleColorFromColor(value);
+                }
+            }
+        }
+        
         [DispId(1)]
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         [Browsable(false)]
