@@ -31,5 +31,6 @@ namespace welrelix.scpax.interop
         [DispId(4)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern IPTxMenuItem Show([In] int aParentWindow, [In] float ax, [In] float ay);
+        [DispId(3)] public virtual extern IPTxMenuItems MenuItems { get; }
     }
 }

@@ -17,6 +17,8 @@ namespace welrelix.scpax.interop
         void ConnectTo([In] int aHandle, [In] bool aTakeOwnership);
         [DispId(2)]
         int Disconnect();
+        [DispId(3)]
+        IPTxMenuItems MenuItems { get; }
         [DispId(4)]
         [return: MarshalAs(UnmanagedType.Interface)]
         IPTxMenuItem Show([In] int aParentWindow, [In] float ax, [In] float ay);
