@@ -491,10 +491,10 @@ namespace Explorer_CSharp
 		{
 			// Exactly one item is checked when the style is one of these four. For any other
 			// style, none is checked.
-			aDetails.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.scvsDetails);
-			aList.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.scvsList);
-			aIcons.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.scvsIcons);
-			aThumbnails.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.scvsThumbnails);
+			aDetails.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.ptvsReport);
+			aList.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.ptvsList);
+			aIcons.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.ptvsIcon);
+			aThumbnails.Checked = (axDorraFenShList.ViewStyle == welrelix.scpax.interop.TPTxViewStyle.ptvsThumbnails);
 		}
 
 		//
@@ -511,22 +511,22 @@ namespace Explorer_CSharp
     /// </summary>
     void detailsMenuItem_Click(object sender, System.EventArgs e)
     {
-      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsDetails;
+      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsReport;
     }
 
     void listMenuItem_Click(object sender, System.EventArgs e)
     {
-      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsList;
+      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsList;
     }
 
     void iconsMenuItem_Click(object sender, System.EventArgs e)
     {
-      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsIcons;
+      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsIcon;
     }
 
     void thumbnailsMenuItem_Click(object sender, System.EventArgs e)
     {
-      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsThumbnails;
+      axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsThumbnails;
     }
 
     void whitespacePopupMenu_Popup(object sender, System.EventArgs e)
@@ -621,7 +621,7 @@ namespace Explorer_CSharp
       } 
       else if (e.Button == favoritesButton) 
       {
-        axDorraFenShList.Folder.CSIDL = welrelix.scpax.interop.TPTxCSIDL.scsiFavorites;
+        axDorraFenShList.Folder.CSIDL = welrelix.scpax.interop.TPTxCSIDL.csidlFavorites;
       } 
       else if (e.Button == detailsButton) 
       {
@@ -629,20 +629,20 @@ namespace Explorer_CSharp
         // Any other style restarts the cycle at Icons.
         switch (axDorraFenShList.ViewStyle) 
         {
-          case welrelix.scpax.interop.TPTxViewStyle.scvsIcons :
-            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsList;
+          case welrelix.scpax.interop.TPTxViewStyle.ptvsIcon :
+            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsList;
             break;
 
-          case welrelix.scpax.interop.TPTxViewStyle.scvsList :
-            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsDetails;
+          case welrelix.scpax.interop.TPTxViewStyle.ptvsList :
+            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsReport;
             break;
 
-          case welrelix.scpax.interop.TPTxViewStyle.scvsDetails :
-            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsThumbnails;
+          case welrelix.scpax.interop.TPTxViewStyle.ptvsReport :
+            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsThumbnails;
             break;
 
           default :
-            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.scvsIcons;
+            axDorraFenShList.ViewStyle = welrelix.scpax.interop.TPTxViewStyle.ptvsIcon;
             break;
         }
       }

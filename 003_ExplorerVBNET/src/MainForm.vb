@@ -49,10 +49,10 @@ Public Class MainForm
     ''' up checked, and none if the list has some other style.
     ''' </summary>
     Private Sub CheckViewStyleMenuItem(ByRef ADetails As System.Windows.Forms.MenuItem, ByVal AList As System.Windows.Forms.MenuItem, ByVal AIcons As System.Windows.Forms.MenuItem, ByVal AThumbnails As System.Windows.Forms.MenuItem)
-        ADetails.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.vsReport)
-        AList.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.vsList)
-        AIcons.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.vsIcon)
-        AThumbnails.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.vsThumbnails)
+        ADetails.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsReport)
+        AList.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsList)
+        AIcons.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsIcon)
+        AThumbnails.Checked = (AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsThumbnails)
     End Sub
 
     Private Sub ViewStylesPopupMenu_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewStylesPopupMenu.Popup
@@ -64,19 +64,19 @@ Public Class MainForm
     ''' twin.
     ''' </summary>
     Private Sub DetailsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsMenuItem.Click, WViewDetailsMenuItem.Click
-        AxDorraFenShList.ViewStyle = TPTxViewStyle.vsReport
+        AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsReport
     End Sub
 
     Private Sub ListMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListMenuItem.Click, WViewListMenuItem.Click
-        AxDorraFenShList.ViewStyle = TPTxViewStyle.vsList
+        AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsList
     End Sub
 
     Private Sub IconsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconsMenuItem.Click, WViewIconsMenuItem.Click
-        AxDorraFenShList.ViewStyle = TPTxViewStyle.vsIcon
+        AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsIcon
     End Sub
 
     Private Sub ThumbnailsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThumbnailsMenuItem.Click, WViewThumbnailsMenuItem.Click
-        AxDorraFenShList.ViewStyle = TPTxViewStyle.vsThumbnails
+        AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsThumbnails
     End Sub
 
     Private Sub InvokeVerb(ByVal aVerb As String)
@@ -102,15 +102,15 @@ Public Class MainForm
             ' Paste always goes into the list's current folder, whichever control has focus.
             AxDorraFenShList.DoCommandForFolder("paste")
         ElseIf e.Button Is FavoritesButton Then
-            AxDorraFenShList.Folder.CSIDL = TPTxCSIDL.FAVORITES
+            AxDorraFenShList.Folder.CSIDL = TPTxCSIDL.csidlFavorites
         ElseIf e.Button Is DetailsButton Then
             ' Clicking the button itself cycles Icon, List, Report, Thumbnails; any other
             ' style restarts at Icon.
             Select Case AxDorraFenShList.ViewStyle
-                Case TPTxViewStyle.vsIcon : AxDorraFenShList.ViewStyle = TPTxViewStyle.vsList
-                Case TPTxViewStyle.vsList : AxDorraFenShList.ViewStyle = TPTxViewStyle.vsReport
-                Case TPTxViewStyle.vsReport : AxDorraFenShList.ViewStyle = TPTxViewStyle.vsThumbnails
-                Case Else : AxDorraFenShList.ViewStyle = TPTxViewStyle.vsIcon
+                Case TPTxViewStyle.ptvsIcon : AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsList
+                Case TPTxViewStyle.ptvsList : AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsReport
+                Case TPTxViewStyle.ptvsReport : AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsThumbnails
+                Case Else : AxDorraFenShList.ViewStyle = TPTxViewStyle.ptvsIcon
             End Select
         End If
     End Sub

@@ -50,8 +50,8 @@ Public Class Form1
         ' Unlike the tree and list, the combo's flag means keep: True adds the item. Each test
         ' runs only while the item is still allowed, so once one filter rejects an item, a later
         ' test cannot bring it back.
-        If (e.aAllowAdd And filterNetworkCheckbox.Checked) Then e.aAllowAdd = Not (AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlNetwork))
-        If (e.aAllowAdd And filterMyComputerCheckbox.Checked) Then e.aAllowAdd = Not (AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlDrives))
+        If (e.aAllowAdd And filterNetworkCheckbox.Checked) Then e.aAllowAdd = Not (AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlNetwork))
+        If (e.aAllowAdd And filterMyComputerCheckbox.Checked) Then e.aAllowAdd = Not (AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlDrives))
         ' ToLower makes the match case-insensitive, but the path must be exactly "a:\" with its
         ' trailing backslash.
         If (e.aAllowAdd And filterADriveCheckbox.Checked) Then e.aAllowAdd = Not (e.aItem.PathName.ToLower.Equals("a:\"))
@@ -62,10 +62,10 @@ Public Class Form1
         ' Tests run only while the node is not yet cancelled, so the first matching filter
         ' decides.
         If (Not (e.aCancel) And filterNetworkCheckbox.Checked) Then
-            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlNetwork)
+            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlNetwork)
         End If
         If (Not (e.aCancel) And filterMyComputerCheckbox.Checked) Then
-            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlDrives)
+            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlDrives)
         End If
         If (Not (e.aCancel) And filterADriveCheckbox.Checked) Then
             e.aCancel = e.aNode.PathName.ToLower.Equals("a:\")
@@ -75,10 +75,10 @@ Public Class Form1
     ' Determine if item should be filtered out from listview
     Private Sub AxDorraFenShList1_OnBeforeAddItem(ByVal sender As Object, ByVal e As welrelix.scpax.IPTxShListEvents_OnBeforeAddItemEvent) Handles AxDorraFenShList1.OnBeforeAddItem
         If (Not (e.aCancel) And filterNetworkCheckbox.Checked) Then
-            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlNetwork)
+            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlNetwork)
         End If
         If (Not (e.aCancel) And filterMyComputerCheckbox.Checked) Then
-            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.pcsidlDrives)
+            e.aCancel = AxDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, welrelix.scpax.interop.TPTxCSIDL.csidlDrives)
         End If
         If (Not (e.aCancel) And filterADriveCheckbox.Checked) Then
             e.aCancel = e.aItem.PathName.ToLower.Equals("a:\")
