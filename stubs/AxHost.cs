@@ -36,7 +36,11 @@ namespace welrelix.scpax
 
         public void BeginInit() { }
 
-        public void EndInit() { }
+        /// <summary>Makes the control object once the designer code is done, shown or hidden (a hidden host gets no handle).</summary>
+        public void EndInit()
+        {
+            CreateOcx();
+        }
 
         public object GetOcx()
         {
@@ -51,6 +55,11 @@ namespace welrelix.scpax
         protected override void OnHandleCreated(EventArgs e)
         {
             base.OnHandleCreated(e);
+            CreateOcx();
+        }
+
+        private void CreateOcx()
+        {
             if (ocx != null) return;
             Type type = typeof(AxHost).Assembly.GetTypes().First(t => !t.IsImport && t.IsClass && t.GUID == clsid && t.IsDefined(typeof(GuidAttribute), false));
             ocx = Activator.CreateInstance(type);
