@@ -39,27 +39,27 @@ Partial Public Class Form1
         ' Each handler places the new node relative to the currently selected node, and only the
         ' attach mode and text differ between the five. Bold is set on the node the call returns.
         AxDorraFenShTree1.AddCustomNode(AxDorraFenShTree1.SelectedNode, "Add", closedIconIndex, openIconIndex, _
-                            TPTxNodeAttachMode.naAdd).Bold = True
+                            TPTxNodeAttachMode.ptnaAdd).Bold = True
     End Sub
 
     Private Sub addFirstButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addFirstButton.Click
         AxDorraFenShTree1.AddCustomNode(AxDorraFenShTree1.SelectedNode, "AddFirst", closedIconIndex, _
-                openIconIndex, TPTxNodeAttachMode.naAddFirst).Bold = True
+                openIconIndex, TPTxNodeAttachMode.ptnaAddFirst).Bold = True
     End Sub
 
     Private Sub insertButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles insertButton.Click
         AxDorraFenShTree1.AddCustomNode(AxDorraFenShTree1.SelectedNode, "Insert", closedIconIndex, _
-            openIconIndex, TPTxNodeAttachMode.naInsert).Bold = True
+            openIconIndex, TPTxNodeAttachMode.ptnaInsert).Bold = True
     End Sub
 
     Private Sub addChildButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addChildButton.Click
         AxDorraFenShTree1.AddCustomNode(AxDorraFenShTree1.SelectedNode, "AddChild", closedIconIndex, _
-            openIconIndex, TPTxNodeAttachMode.naAddChild).Bold = True
+            openIconIndex, TPTxNodeAttachMode.ptnaAddChild).Bold = True
     End Sub
 
     Private Sub addChildFirstButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addChildFirstButton.Click
         AxDorraFenShTree1.AddCustomNode(AxDorraFenShTree1.SelectedNode, "AddChildFirst", closedIconIndex, _
-            openIconIndex, TPTxNodeAttachMode.naAddChildFirst).Bold = True
+            openIconIndex, TPTxNodeAttachMode.ptnaAddChildFirst).Bold = True
     End Sub
 
 End Class
