@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Windows.Forms;
@@ -11,7 +12,9 @@ namespace Scpax.Tests
         [Fact]
         public void ShowOpenGivesBackTheChosenFileAndRaisesFormShowAndFormClose()
         {
-            string file = Path.GetTempFileName();
+            // In the test home: Mono's file dialog in a busy /tmp can hold off the timer that answers it.
+            string file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "o1.txt");
+            File.WriteAllText(file, "");
             using (var form = new Form())
             using (var dialog = new AxDorraFenShOpenSaveDlg())
             {
