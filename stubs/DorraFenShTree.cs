@@ -45,8 +45,11 @@ namespace welrelix.scpax.stubs
             set { CheckBoxes = value; }
         }
 
-        /// <summary>Linking to the list comes with the programs that use it; the value is kept.</summary>
+        /// <summary>The linked list; the list follows the tree's selected folder.</summary>
         public welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+
+        /// <summary>The combo linked to this tree (its ShTree); it shows the tree's selected folder.</summary>
+        internal DorraFenShCombo Combo { get; set; }
 
         public IPTxShFolder BaseFolder
         {
@@ -178,7 +181,40 @@ namespace welrelix.scpax.stubs
         protected override void OnAfterSelect(TreeViewEventArgs e)
         {
             base.OnAfterSelect(e);
-            if (e.Node is ShTreeNode node) afterSelChange?.Invoke(node);
+            if (!(e.Node is ShTreeNode node)) return;
+            if (node.Item != null) Combo?.ShowFolder(node.Item);
+            afterSelChange?.Invoke(node);
+        }
+
+        /// <summary>Makes "New Folder" (or "New Folder (2)" …) in the selected folder, selects its node and, with aEditName, starts editing its name.</summary>
+        public bool CreateNewFolder(bool aEditName)
+        {
+            if (!(SelectedNode is ShTreeNode parent) || parent.Item == null || !parent.Item.IsFileSystem) return false;
+            var folder = new ShellItem(Shell.CreateNewFolder(parent.Item));
+            if (parent.Filled) Add(parent.Nodes, parent.Item.Children(true).ToList().IndexOf(folder), folder);
+            parent.Expand();
+            ShTreeNode node = parent.Nodes.OfType<ShTreeNode>().FirstOrDefault(n => folder.Equals(n.Item));
+            if (node == null) return false;
+            SelectedNode = node;
+            if (!aEditName) return true;
+            LabelEdit = true;
+            node.BeginEdit();
+            return true;
+        }
+
+        /// <summary>A finished edit renames the folder; a name that is empty or taken keeps the old one.</summary>
+        protected override void OnAfterLabelEdit(NodeLabelEditEventArgs e)
+        {
+            base.OnAfterLabelEdit(e);
+            LabelEdit = false;
+            if (e.Label == null || !(e.Node is ShTreeNode node) || node.Item == null) return;
+            if (!Shell.Rename(node.Item, e.Label))
+            {
+                e.CancelEdit = true;
+                return;
+            }
+            node.Item = new ShellItem(Path.Combine(Path.GetDirectoryName(node.Item.Key), e.Label));
+            if (node == SelectedNode) OnAfterSelect(new TreeViewEventArgs(node));
         }
 
         protected override void OnMouseUp(MouseEventArgs e)
@@ -211,7 +247,6 @@ namespace welrelix.scpax.stubs
         }
 
         public void AboutBox() { throw new NotSupportedException(); }
-        public bool CreateNewFolder(bool aEditName) { throw new NotSupportedException(); }
         public void GoUp(int aLevels) { throw new NotSupportedException(); }
         public IPTxShTreeNode HitTest(float x, float y) { throw new NotSupportedException(); }
         public IPTxShHitTestInfo HitTestInfo(float x, float y) { throw new NotSupportedException(); }
@@ -267,7 +302,7 @@ namespace welrelix.scpax.stubs
         }
 
         /// <summary>The folder, or null for a custom node.</summary>
-        public ShellItem Item { get; }
+        public ShellItem Item { get; set; }
 
         /// <summary>Whether the subfolders have taken the placeholder's place.</summary>
         public bool Filled { get; set; }
