@@ -17,6 +17,18 @@ namespace welrelix.scpax
         private object ocx;
         private AboutBoxDelegate aboutBoxDelegate;
 
+        /// <summary>
+        /// Mono never counts itself user-interactive, so an exception left from an event handler
+        /// ends the program; .NET shows its exception dialog and goes on (Abort ends it): so here.
+        /// </summary>
+        static AxHost()
+        {
+            Application.ThreadException += (s, e) =>
+            {
+                if (new ThreadExceptionDialog(e.Exception).ShowDialog() == DialogResult.Abort) Application.Exit();
+            };
+        }
+
         protected AxHost(string clsid)
         {
             this.clsid = new Guid(clsid);

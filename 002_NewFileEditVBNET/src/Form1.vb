@@ -46,7 +46,7 @@ Partial Public Class Form1
 
 			IsCreatingNewFile = true 'indicate we're in the middle of creating a file
 			FileNumber += 1 'increment ensures unique file name
-			NewFileName = AxDorraFenShList1.Folder.PathName + "\NewFile" + FileNumber.ToString()
+			NewFileName = System.IO.Path.Combine(AxDorraFenShList1.Folder.PathName, "NewFile" + FileNumber.ToString())
 			' CreateNew throws if the file already exists, skipping Refresh(). FileNumber
 			' stays advanced, so the next click tries the next number.
 			Dim fs As System.IO.FileStream = New System.IO.FileStream(NewFileName, System.IO.FileMode.CreateNew)

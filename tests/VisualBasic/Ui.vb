@@ -1,6 +1,8 @@
+Imports System.IO
+Imports System.Linq
 Imports System.Reflection
 
-''' <summary>Reaches a form's controls and plays the user's mouse on a hosted control.</summary>
+''' <summary>Reaches a form's controls, plays the user's mouse and keys, watches menus and answers modal dialogs.</summary>
 Friend Module Ui
     Public Function Field(Of T)(owner As Object, name As String) As T
         Return CType(owner.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(owner), T)
@@ -11,5 +13,55 @@ Friend Module Ui
         For Each method As String In New String() {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
             GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {e})
         Next
+    End Sub
+
+    ''' <summary>Calls a control's protected On* method, as the user's action would.</summary>
+    Public Sub [On](control As Object, method As String, e As EventArgs)
+        Dim found As MethodInfo = Nothing
+        Dim type As Type = control.GetType()
+        Do While found Is Nothing
+            found = type.GetMethod(method, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            type = type.BaseType
+        Loop
+        found.Invoke(control, New Object() {e})
+    End Sub
+
+    ''' <summary>A new folder under $HOME holding the given files and (ending in "/") folders.</summary>
+    Public Function Folder(name As String, ParamArray entries As String()) As String
+        Dim dir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), name)
+        Directory.CreateDirectory(dir)
+        For Each entry As String In entries
+            If entry.EndsWith("/") Then Directory.CreateDirectory(Path.Combine(dir, entry)) Else File.WriteAllText(Path.Combine(dir, entry), entry)
+        Next
+        Return dir
+    End Function
+
+    Public Function Names(list As ListView) As String()
+        Return list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+    End Function
+
+    ''' <summary>Whether the action shows the context menu (Mono runs it modal); a shown menu is closed again.</summary>
+    Public Function Shows(menu As ContextMenu, action As Action) As Boolean
+        Dim shown As Boolean = False
+        Dim popup As EventHandler = Sub(s, e)
+                                        shown = True
+                                        menu.SourceControl.BeginInvoke(New Action(Sub() GetType(ContextMenu).GetMethod("Hide", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(menu, Nothing)))
+                                    End Sub
+        AddHandler menu.Popup, popup
+        action()
+        RemoveHandler menu.Popup, popup
+        Return shown
+    End Function
+
+    ''' <summary>Once a dialog with this title shows (it runs modal), hands it to answer.</summary>
+    Public Sub Answer(title As String, answer As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = title AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   timer.Dispose()
+                                   answer(dialog)
+                               End Sub
+        timer.Start()
     End Sub
 End Module

@@ -1,0 +1,106 @@
+// Part of the stand-in for the shell list control (stubs/DorraFenShList.cs): the objects it hands
+// out: its items (IPTxShListItem, a ListViewItem with the shell item behind it, or none for a
+// custom item), its item collection (IPTxShListItems) and the result of HitTestInfo.
+using System;
+using System.Collections;
+using System.IO;
+using System.Windows.Forms;
+using welrelix.scpax.interop;
+
+namespace welrelix.scpax.stubs
+{
+    internal sealed class ShellListItem : ListViewItem, IPTxShListItem
+    {
+        /// <summary>An item of the list's folder: name, size, type and modified date.</summary>
+        public ShellListItem(ShellItem item)
+            : base(item.DisplayName, Shell.ImageIndex(item, false))
+        {
+            Item = item;
+            bool file = item.IsFileSystem && !item.IsFolder;
+            SubItems.Add(file ? (item.Size + 1023) / 1024 + " KB" : "");
+            SubItems.Add(item.TypeName);
+            SubItems.Add(item.IsFileSystem ? (item.IsFolder ? Directory.GetLastWriteTime(item.Key) : File.GetLastWriteTime(item.Key)).ToString("g") : "");
+        }
+
+        /// <summary>The shell item behind it.</summary>
+        public ShellItem Item { get; set; }
+
+        public string PathName => Item.PathName;
+
+        public string DisplayName => Item.DisplayName;
+
+        public bool IsFileSystem => Item.IsFileSystem;
+
+        public int AbsoluteIdList => Item.IdList;
+
+        public void EnsureVisible(bool aPartialOk) => EnsureVisible();
+
+        /// <summary>Starts editing the name; false for an item that is not in the file system.</summary>
+        public bool EditText()
+        {
+            if (ListView == null || !Item.IsFileSystem) return false;
+            ListView.LabelEdit = true;
+            BeginEdit();
+            return true;
+        }
+
+        public object _ObjectDefault => throw new NotSupportedException();
+        public int Image { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Editable => throw new NotSupportedException();
+        public bool Bold { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Highlight { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public void DoCommand(string aCmd) { throw new NotSupportedException(); }
+        public void Open() { throw new NotSupportedException(); }
+        public void EndEdit(bool aCancel) { throw new NotSupportedException(); }
+        public bool IsCustom => throw new NotSupportedException();
+        public int Attributes => throw new NotSupportedException();
+        public int Size => throw new NotSupportedException();
+        public long Size64 => throw new NotSupportedException();
+        public bool IsFileSystemAncestor => throw new NotSupportedException();
+        public bool IsFolder => throw new NotSupportedException();
+        public bool IsFile => throw new NotSupportedException();
+    }
+
+    /// <summary>The list's items as IPTxShListItems.</summary>
+    internal sealed class ShellListItems : IPTxShListItems
+    {
+        private readonly ListView list;
+
+        public ShellListItems(ListView list)
+        {
+            this.list = list;
+        }
+
+        public int Count => list.Items.Count;
+
+        public void Clear() => list.Items.Clear();
+
+        public IEnumerator GetEnumerator() { throw new NotSupportedException(); }
+        IPTxShListItem IPTxShListItems.this[int Index] => throw new NotSupportedException();
+        IPTxShListItem IPTxShListItems.get_Item(int Index) { throw new NotSupportedException(); }
+        public void Delete(int aIndexIndex) { throw new NotSupportedException(); }
+    }
+
+    /// <summary>Where a point of the list lies: Nowhere is inside the list but on no item.</summary>
+    internal sealed class ShellHitTestInfo : IPTxShHitTestInfo
+    {
+        public ShellHitTestInfo(bool nowhere)
+        {
+            Nowhere = nowhere;
+        }
+
+        public bool Nowhere { get; }
+
+        public bool Above => throw new NotSupportedException();
+        public bool Below => throw new NotSupportedException();
+        public bool OnItem => throw new NotSupportedException();
+        public bool OnButton => throw new NotSupportedException();
+        public bool OnIcon => throw new NotSupportedException();
+        public bool OnIndent => throw new NotSupportedException();
+        public bool OnLabel => throw new NotSupportedException();
+        public bool OnRight => throw new NotSupportedException();
+        public bool OnStateIcon => throw new NotSupportedException();
+        public bool ToLeft => throw new NotSupportedException();
+        public bool ToRight => throw new NotSupportedException();
+    }
+}
