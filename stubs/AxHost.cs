@@ -16,6 +16,7 @@ namespace welrelix.scpax
         private readonly Guid clsid;
         private object ocx;
         private AboutBoxDelegate aboutBoxDelegate;
+        private static AxHost lastFocused;
 
         /// <summary>
         /// Mono never counts itself user-interactive, so an exception left from an event handler
@@ -40,10 +41,14 @@ namespace welrelix.scpax
         [Browsable(false)]
         public System.Windows.Forms.AxHost.State OcxState { get; set; }
 
-        /// <summary>The hosted control's focus; the host itself never keeps it.</summary>
+        /// <summary>
+        /// The hosted control's focus; the host itself never keeps it. Mono's ToolBar takes the
+        /// focus on a click, which Windows' does not, so while a ToolBar holds it the focus still
+        /// counts for the control that had it last.
+        /// </summary>
         public new bool Focused
         {
-            get { return ocx is Control control ? control.Focused : base.Focused; }
+            get { return ocx is Control control ? control.Focused || lastFocused == this && FindForm()?.ActiveControl is ToolBar : base.Focused; }
         }
 
         public void BeginInit() { }
@@ -78,6 +83,7 @@ namespace welrelix.scpax
             if (ocx is Control control)
             {
                 control.Dock = DockStyle.Fill;
+                control.GotFocus += (s, e) => lastFocused = this;
                 Controls.Add(control);
             }
             AttachInterfaces();
@@ -122,15 +128,12 @@ namespace welrelix.scpax
 
         protected static Font GetFontFromIFont(object font)
         {
-            stdole.Font f = font as stdole.Font;
-            if (f == null) return null;
-            FontStyle style = (f.Bold ? FontStyle.Bold : 0) | (f.Italic ? FontStyle.Italic : 0) | (f.Underline ? FontStyle.Underline : 0) | (f.Strikethrough ? FontStyle.Strikeout : 0);
-            return new Font(f.Name, (float)f.Size, style);
+            return OleFont.ToFont(font as stdole.Font);
         }
 
         protected static object GetIFontFromFont(Font font)
         {
-            throw new NotSupportedException("There are no OLE fonts on this machine.");
+            return font == null ? null : new OleFont(font);
         }
 
         public delegate void AboutBoxDelegate();

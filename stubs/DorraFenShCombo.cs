@@ -5,6 +5,7 @@
 using System;
 using System.Collections;
 using System.Collections.Generic;
+using System.Drawing;
 using System.Linq;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
@@ -23,6 +24,10 @@ namespace welrelix.scpax.stubs
         public DorraFenShCombo()
         {
             DropDownStyle = ComboBoxStyle.DropDownList;
+            // Its own colours and font, so that it never asks the host, whose come from here.
+            BackColor = SystemColors.Window;
+            ForeColor = SystemColors.WindowText;
+            Font = Control.DefaultFont;
         }
 
         protected override void OnHandleCreated(EventArgs e)
@@ -96,9 +101,9 @@ namespace welrelix.scpax.stubs
         public void AboutBox() { throw new NotSupportedException(); }
         public void Synchronize(bool aApplyToGroup) { throw new NotSupportedException(); }
         public void GoUp(int aLevels) { throw new NotSupportedException(); }
-        uint IPTxShCombo.BackColor { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
-        uint IPTxShCombo.ForeColor { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
-        stdole.StdFont IPTxShCombo.Font { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        uint IPTxShCombo.BackColor { get => OleColor.FromColor(BackColor); set => BackColor = OleColor.ToColor(value); }
+        uint IPTxShCombo.ForeColor { get => OleColor.FromColor(ForeColor); set => ForeColor = OleColor.ToColor(value); }
+        stdole.StdFont IPTxShCombo.Font { get => new OleFont(Font); set => Font = OleFont.ToFont(value); }
         public int hWnd => throw new NotSupportedException();
         public int DropDownLines { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
         public float IndentSize { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }

@@ -58,11 +58,15 @@ namespace welrelix.scpax.stubs
             return list;
         }
 
+        /// <summary>The tree this list is linked to (the tree's ShList); it follows the list's folder.</summary>
+        internal DorraFenShTree Tree { get; set; }
+
         /// <summary>Moves the list to a folder: fills it (with AutoFill) and raises OnFolderChanged.</summary>
         internal void Browse(ShellItem item)
         {
             folder.Item = item;
             if (autoFill) Fill();
+            if (Tree != null && !(Tree.SelectedNode is ShTreeNode node && item.Equals(node.Item))) Tree.SelectFolder(item);
             folderChanged?.Invoke();
         }
 

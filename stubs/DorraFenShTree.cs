@@ -45,8 +45,20 @@ namespace welrelix.scpax.stubs
             set { CheckBoxes = value; }
         }
 
-        /// <summary>The linked list; the list follows the tree's selected folder.</summary>
-        public welrelix.scpax.interop.DorraFenShList ShList { get; set; }
+        private welrelix.scpax.interop.DorraFenShList list;
+
+        /// <summary>The linked list: it follows the tree's selected folder, and the tree follows a folder opened in it.</summary>
+        public welrelix.scpax.interop.DorraFenShList ShList
+        {
+            get { return list; }
+            set
+            {
+                list = value;
+                if (!(list is DorraFenShList linked)) return;
+                linked.Tree = this;
+                SelectFolder(((ShellFolder)linked.Folder).Item);
+            }
+        }
 
         /// <summary>The combo linked to this tree (its ShTree); it shows the tree's selected folder.</summary>
         internal DorraFenShCombo Combo { get; set; }
@@ -182,7 +194,11 @@ namespace welrelix.scpax.stubs
         {
             base.OnAfterSelect(e);
             if (!(e.Node is ShTreeNode node)) return;
-            if (node.Item != null) Combo?.ShowFolder(node.Item);
+            if (node.Item != null)
+            {
+                Combo?.ShowFolder(node.Item);
+                if (list is DorraFenShList linked && !node.Item.Equals(((ShellFolder)linked.Folder).Item)) linked.Browse(node.Item);
+            }
             afterSelChange?.Invoke(node);
         }
 
