@@ -208,6 +208,7 @@ namespace welrelix.scpax.stubs
             if (!(SelectedNode is ShTreeNode parent) || parent.Item == null || !parent.Item.IsFileSystem) return false;
             var folder = new ShellItem(Shell.CreateNewFolder(parent.Item));
             if (parent.Filled) Add(parent.Nodes, parent.Item.Children(true).ToList().IndexOf(folder), folder);
+            else FillChildren(parent);
             parent.Expand();
             ShTreeNode node = parent.Nodes.OfType<ShTreeNode>().FirstOrDefault(n => folder.Equals(n.Item));
             if (node == null) return false;

@@ -534,7 +534,7 @@ namespace Explorer_CSharp
       checkViewStyleMenuItem(ref wViewDetailsMenuItem, ref wViewListMenuItem, ref wViewIconsMenuItem, ref wViewThumbnailsMenuItem);
       // Paste is enabled only when the clipboard holds file-drop data, allowing data that can be
       // converted to that format.
-      wPasteMenuItem.Enabled = Clipboard.GetDataObject().GetDataPresent(DataFormats.FileDrop, true);
+      wPasteMenuItem.Enabled = Clipboard.GetDataObject()?.GetDataPresent(DataFormats.FileDrop, true) == true;
     }
 
     void wPasteMenuItem_Click(object sender, System.EventArgs e)

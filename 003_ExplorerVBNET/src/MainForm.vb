@@ -129,7 +129,7 @@ Public Class MainForm
     Private Sub WhitespacePopupMenu_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles WhitespacePopupMenu.Popup
         CheckViewStyleMenuItem(WViewDetailsMenuItem, WViewListMenuItem, WViewIconsMenuItem, WViewThumbnailsMenuItem)
         ' Paste is enabled only when the clipboard holds a file drop list.
-        WPasteMenuItem.Enabled = System.Windows.Forms.Clipboard.GetDataObject().GetDataPresent(DataFormats.FileDrop, True)
+        WPasteMenuItem.Enabled = If(System.Windows.Forms.Clipboard.GetDataObject()?.GetDataPresent(DataFormats.FileDrop, True), False)
     End Sub
 
     Private Sub WPropertiesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WPropertiesMenuItem.Click
