@@ -4,7 +4,13 @@
 // the file filter keeps files that match one of its ';'-separated wildcards, folders always show.
 // It fills itself when its folder is set, on Refresh and, with DynamicRefresh, after a shell verb
 // changed the file system: OnBeforeFill, OnBeforeAddItem (cancel drops the item) and
-// OnAfterAddItem for each item, OnAfterFill. A finished edit of an item's name renames it.
+// OnAfterAddItem for each item, OnAfterFill; a custom item stays until the next fill. A finished
+// edit of an item's name renames it. Items drag as a file list (OnOleStartDrag may stop it); files
+// dropped on a folder item (OnOleDragOver may refuse, then OnOleDragDrop) move there, or with Ctrl
+// are copied; no program reads these events' IPTxDataObject, which is null. A right-click on
+// selected items shows the shell context menu (stubs/ShellMenu.cs): OnBeforeShellMenuPopup,
+// OnPopupHint while an item is highlighted, OnAfterShellMenuSelection after a pick, then its verb
+// unless cancelled.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -35,6 +41,12 @@ namespace welrelix.scpax.stubs
         private IPTxShListEvents_OnMouseDownEventHandler mouseDown;
         private IPTxShListEvents_OnMouseMoveEventHandler mouseMove;
         private IPTxShListEvents_OnMouseUpEventHandler mouseUp;
+        private IPTxShListEvents_OnOleStartDragEventHandler oleStartDrag;
+        private IPTxShListEvents_OnOleDragOverEventHandler oleDragOver;
+        private IPTxShListEvents_OnOleDragDropEventHandler oleDragDrop;
+        private IPTxShListEvents_OnBeforeShellMenuPopupEventHandler beforeShellMenuPopup;
+        private IPTxShListEvents_OnAfterShellMenuSelectionEventHandler afterShellMenuSelection;
+        private IPTxShListEvents_OnPopupHintEventHandler popupHint;
 
         public DorraFenShList()
         {
@@ -47,6 +59,7 @@ namespace welrelix.scpax.stubs
             Columns.Add("Type", 100);
             Columns.Add("Modified", 120);
             View = View.LargeIcon;
+            AllowDrop = true;
             Shell.Changed += ShellChanged;
             Fill();
         }
@@ -161,7 +174,7 @@ namespace welrelix.scpax.stubs
             if (!folder.Item.IsFileSystem) return false;
             string path = Shell.CreateNewFolder(folder.Item);
             Fill();
-            ShellListItem item = Items.Cast<ShellListItem>().FirstOrDefault(i => i.Item.Key == path);
+            ShellListItem item = Items.Cast<ShellListItem>().FirstOrDefault(i => i.Item?.Key == path);
             if (aEditNow && item != null)
             {
                 item.EnsureVisible();
@@ -170,11 +183,23 @@ namespace welrelix.scpax.stubs
             return true;
         }
 
-        /// <summary>Opens the item: OnBeforeOpen first, then a folder browses into it unless handled.</summary>
+        /// <summary>An item with no file behind it, whose Tag the program sets; it stays until the next fill.</summary>
+        public IPTxShListItem AddCustomItem(string aCaption, int AIconIndex)
+        {
+            var item = new ShellListItem(aCaption, AIconIndex);
+            Items.Add(item);
+            return item;
+        }
+
         protected override void OnItemActivate(EventArgs e)
         {
             base.OnItemActivate(e);
-            var item = (ShellListItem)Selected;
+            Open((ShellListItem)Selected);
+        }
+
+        /// <summary>Opens the item: OnBeforeOpen first, then a folder browses into it unless handled.</summary>
+        private void Open(ShellListItem item)
+        {
             if (item == null) return;
             bool handled = false;
             beforeOpen?.Invoke(ref handled);
@@ -211,13 +236,87 @@ namespace welrelix.scpax.stubs
         {
             base.OnMouseUp(e);
             mouseUp?.Invoke(DorraFenGroup.OleButton(e.Button), DorraFenGroup.OleShift(), e.X, e.Y);
+            if (e.Button == MouseButtons.Right && GetItemAt(e.X, e.Y) is ShellListItem item && item.Selected) ShowShellMenu(e.Location);
+        }
+
+        private void ShowShellMenu(Point at)
+        {
+            List<ShellListItem> selected = SelectedItems.Cast<ShellListItem>().ToList();
+            var menu = new ShellContextMenu();
+            bool cancel = false;
+            beforeShellMenuPopup?.Invoke(menu, new ShellListSearch(selected), ShellContextMenu.FirstCustomId, ref cancel);
+            if (cancel) return;
+            menu.Popup(this, at, hint => popupHint?.Invoke(hint), id =>
+            {
+                bool cancelDefault = false;
+                afterShellMenuSelection?.Invoke(new ShellListSearch(selected), id, ref cancelDefault);
+                string verb = ShellContextMenu.VerbOf(id);
+                if (cancelDefault || verb == null) return;
+                if (verb == "open") Open(selected[0]);
+                else Shell.DoCommand(verb, selected.Where(i => i.Item != null).Select(i => i.Item).ToList(), this);
+            });
+        }
+
+        protected override void OnItemDrag(ItemDragEventArgs e)
+        {
+            base.OnItemDrag(e);
+            int allowed = (int)(DragDropEffects.Copy | DragDropEffects.Move);
+            oleStartDrag?.Invoke(null, ref allowed);
+            string[] files = SelectedShellItems.Where(i => i.IsFileSystem).Select(i => i.Key).ToArray();
+            if (allowed != 0 && files.Length > 0) DoDragDrop(new DataObject(DataFormats.FileDrop, files), (DragDropEffects)allowed);
+        }
+
+        protected override void OnDragEnter(DragEventArgs e)
+        {
+            base.OnDragEnter(e);
+            DragOver(e, 0);
+        }
+
+        protected override void OnDragOver(DragEventArgs e)
+        {
+            base.OnDragOver(e);
+            DragOver(e, 2);
+        }
+
+        /// <summary>OnOleDragOver (aState 0 entering, 2 over) with the effect a drop there would have; 0 refuses it.</summary>
+        private void DragOver(DragEventArgs e, short state)
+        {
+            Point p = PointToClient(new Point(e.X, e.Y));
+            int effect = DropEffect(e, p);
+            short button = DorraFenGroup.OleButton(MouseButtons), shift = DorraFenGroup.OleShift();
+            oleDragOver?.Invoke(null, ref effect, ref button, ref shift, p.X, p.Y, state);
+            e.Effect = (DragDropEffects)effect;
+        }
+
+        protected override void OnDragDrop(DragEventArgs e)
+        {
+            base.OnDragDrop(e);
+            Point p = PointToClient(new Point(e.X, e.Y));
+            int effect = DropEffect(e, p);
+            short button = DorraFenGroup.OleButton(MouseButtons), shift = DorraFenGroup.OleShift();
+            oleDragDrop?.Invoke(null, ref effect, ref button, ref shift, p.X, p.Y);
+            ShellItem target = DropTarget(e, p);
+            if (effect != 0 && target != null) Shell.Transfer((string[])e.Data.GetData(DataFormats.FileDrop), target.Key, effect == (int)DragDropEffects.Move);
+        }
+
+        /// <summary>The folder item under the pointer that dropped files would go into, or null.</summary>
+        private ShellItem DropTarget(DragEventArgs e, Point p)
+        {
+            ShellItem target = (GetItemAt(p.X, p.Y) as ShellListItem)?.Item;
+            return e.Data.GetData(DataFormats.FileDrop) is string[] files && target != null && target.IsFileSystem && target.IsFolder && !files.Contains(target.Key) ? target : null;
+        }
+
+        /// <summary>Move, or with Ctrl copy, where the source allows it and the pointer is on a folder item; else 0.</summary>
+        private int DropEffect(DragEventArgs e, Point p)
+        {
+            DragDropEffects wanted = (ModifierKeys & Keys.Control) != 0 ? DragDropEffects.Copy : DragDropEffects.Move;
+            return DropTarget(e, p) == null ? 0 : (int)(e.AllowedEffect & wanted);
         }
 
         public void AboutBox() { throw new NotSupportedException(); }
         public void Synchronize(bool aApplyToGroup) { throw new NotSupportedException(); }
         public void SortByColumn(int aColumn, bool aAscending) { throw new NotSupportedException(); }
         public IPTxShListSearch StartSearch() { throw new NotSupportedException(); }
-        public IPTxShListItem AddCustomItem(string aCaption, int AIconIndex) { throw new NotSupportedException(); }
 
         event IPTxShListEvents_OnBeforeAddItemEventHandler IPTxShListEvents_Event.OnBeforeAddItem { add { beforeAddItem += value; } remove { beforeAddItem -= value; } }
         event IPTxShListEvents_OnAfterAddItemEventHandler IPTxShListEvents_Event.OnAfterAddItem { add { afterAddItem += value; } remove { afterAddItem -= value; } }
@@ -228,6 +327,12 @@ namespace welrelix.scpax.stubs
         event IPTxShListEvents_OnMouseDownEventHandler IPTxShListEvents_Event.OnMouseDown { add { mouseDown += value; } remove { mouseDown -= value; } }
         event IPTxShListEvents_OnMouseMoveEventHandler IPTxShListEvents_Event.OnMouseMove { add { mouseMove += value; } remove { mouseMove -= value; } }
         event IPTxShListEvents_OnMouseUpEventHandler IPTxShListEvents_Event.OnMouseUp { add { mouseUp += value; } remove { mouseUp -= value; } }
+        event IPTxShListEvents_OnOleStartDragEventHandler IPTxShListEvents_Event.OnOleStartDrag { add { oleStartDrag += value; } remove { oleStartDrag -= value; } }
+        event IPTxShListEvents_OnOleDragOverEventHandler IPTxShListEvents_Event.OnOleDragOver { add { oleDragOver += value; } remove { oleDragOver -= value; } }
+        event IPTxShListEvents_OnOleDragDropEventHandler IPTxShListEvents_Event.OnOleDragDrop { add { oleDragDrop += value; } remove { oleDragDrop -= value; } }
+        event IPTxShListEvents_OnBeforeShellMenuPopupEventHandler IPTxShListEvents_Event.OnBeforeShellMenuPopup { add { beforeShellMenuPopup += value; } remove { beforeShellMenuPopup -= value; } }
+        event IPTxShListEvents_OnAfterShellMenuSelectionEventHandler IPTxShListEvents_Event.OnAfterShellMenuSelection { add { afterShellMenuSelection += value; } remove { afterShellMenuSelection -= value; } }
+        event IPTxShListEvents_OnPopupHintEventHandler IPTxShListEvents_Event.OnPopupHint { add { popupHint += value; } remove { popupHint -= value; } }
         // No program asks for these: never raised.
         event IPTxShListEvents_OnClickEventHandler IPTxShListEvents_Event.OnClick { add { } remove { } }
         event IPTxShListEvents_OnDblClickEventHandler IPTxShListEvents_Event.OnDblClick { add { } remove { } }
@@ -237,17 +342,11 @@ namespace welrelix.scpax.stubs
         event IPTxShListEvents_OnBeforeLabelEditEventHandler IPTxShListEvents_Event.OnBeforeLabelEdit { add { } remove { } }
         event IPTxShListEvents_OnAfterLabelEditEventHandler IPTxShListEvents_Event.OnAfterLabelEdit { add { } remove { } }
         event IPTxShListEvents_OnDeleteItemEventHandler IPTxShListEvents_Event.OnDeleteItem { add { } remove { } }
-        event IPTxShListEvents_OnPopupHintEventHandler IPTxShListEvents_Event.OnPopupHint { add { } remove { } }
         event IPTxShListEvents_OnBeforeSelectionChangeEventHandler IPTxShListEvents_Event.OnBeforeSelectionChange { add { } remove { } }
         event IPTxShListEvents_OnAfterSelectionChangeEventHandler IPTxShListEvents_Event.OnAfterSelectionChange { add { } remove { } }
         event IPTxShListEvents_OnBeforeStateChangeEventHandler IPTxShListEvents_Event.OnBeforeStateChange { add { } remove { } }
         event IPTxShListEvents_OnAfterStateChangeEventHandler IPTxShListEvents_Event.OnAfterStateChange { add { } remove { } }
-        event IPTxShListEvents_OnBeforeShellMenuPopupEventHandler IPTxShListEvents_Event.OnBeforeShellMenuPopup { add { } remove { } }
-        event IPTxShListEvents_OnAfterShellMenuSelectionEventHandler IPTxShListEvents_Event.OnAfterShellMenuSelection { add { } remove { } }
         event IPTxShListEvents_OnItemContextMenuEventHandler IPTxShListEvents_Event.OnItemContextMenu { add { } remove { } }
-        event IPTxShListEvents_OnOleDragOverEventHandler IPTxShListEvents_Event.OnOleDragOver { add { } remove { } }
-        event IPTxShListEvents_OnOleDragDropEventHandler IPTxShListEvents_Event.OnOleDragDrop { add { } remove { } }
-        event IPTxShListEvents_OnOleStartDragEventHandler IPTxShListEvents_Event.OnOleStartDrag { add { } remove { } }
         event IPTxShListEvents_OnOleGiveFeedbackEventHandler IPTxShListEvents_Event.OnOleGiveFeedback { add { } remove { } }
         event IPTxShListEvents_OnOleCompleteDragEventHandler IPTxShListEvents_Event.OnOleCompleteDrag { add { } remove { } }
         event IPTxShListEvents_OnBeforeCheckEventHandler IPTxShListEvents_Event.OnBeforeCheck { add { } remove { } }

@@ -1,9 +1,12 @@
 // Part of the stand-in for the shell list control (stubs/DorraFenShList.cs): the objects it hands
 // out: its items (IPTxShListItem, a ListViewItem with the shell item behind it, or none for a
-// custom item), its item collection (IPTxShListItems) and the result of HitTestInfo.
+// custom item), its item collection (IPTxShListItems), the selected items that its shell menu events
+// hand on (IPTxShListSearch) and the result of HitTestInfo.
 using System;
 using System.Collections;
+using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Windows.Forms;
 using welrelix.scpax.interop;
 
@@ -22,14 +25,20 @@ namespace welrelix.scpax.stubs
             SubItems.Add(item.IsFileSystem ? (item.IsFolder ? Directory.GetLastWriteTime(item.Key) : File.GetLastWriteTime(item.Key)).ToString("g") : "");
         }
 
-        /// <summary>The shell item behind it.</summary>
+        /// <summary>A custom item, with no file behind it.</summary>
+        public ShellListItem(string caption, int image)
+            : base(caption, image)
+        {
+        }
+
+        /// <summary>The shell item behind it; null for a custom item.</summary>
         public ShellItem Item { get; set; }
 
-        public string PathName => Item.PathName;
+        public string PathName => Item?.PathName ?? "";
 
-        public string DisplayName => Item.DisplayName;
+        public string DisplayName => Item?.DisplayName ?? Text;
 
-        public bool IsFileSystem => Item.IsFileSystem;
+        public bool IsFileSystem => Item != null && Item.IsFileSystem;
 
         public int AbsoluteIdList => Item.IdList;
 
@@ -38,7 +47,7 @@ namespace welrelix.scpax.stubs
         /// <summary>Starts editing the name; false for an item that is not in the file system.</summary>
         public bool EditText()
         {
-            if (ListView == null || !Item.IsFileSystem) return false;
+            if (ListView == null || !IsFileSystem) return false;
             ListView.LabelEdit = true;
             BeginEdit();
             return true;
@@ -79,6 +88,29 @@ namespace welrelix.scpax.stubs
         IPTxShListItem IPTxShListItems.this[int Index] => throw new NotSupportedException();
         IPTxShListItem IPTxShListItems.get_Item(int Index) { throw new NotSupportedException(); }
         public void Delete(int aIndexIndex) { throw new NotSupportedException(); }
+    }
+
+    /// <summary>The items a shell menu was opened on, to enumerate.</summary>
+    internal sealed class ShellListSearch : IPTxShListSearch
+    {
+        private readonly List<ShellListItem> items;
+
+        public ShellListSearch(IEnumerable<ShellListItem> items)
+        {
+            this.items = items.ToList();
+        }
+
+        public IEnumerator GetEnumerator() => items.GetEnumerator();
+
+        public IPTxShListItem CurrentItem { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public TPTxLvSearchDirection Direction { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool None { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Cut { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool DropHighlighted { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Focused { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Selected { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public bool Activating { get => throw new NotSupportedException(); set => throw new NotSupportedException(); }
+        public IPTxShListItem Next() { throw new NotSupportedException(); }
     }
 
     /// <summary>Where a point of the list lies: Nowhere is inside the list but on no item.</summary>

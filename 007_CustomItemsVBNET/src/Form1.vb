@@ -70,7 +70,7 @@ Public Class Form1
     End Sub 'AxDorraFenShList1_OnOleStartDrag
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        AxDorraFenShList1.Folder.CSIDL = welrelix.scpax.interop.TPTxCSIDL.CSIDL_PERSONAL
+        AxDorraFenShList1.Folder.CSIDL = welrelix.scpax.interop.TPTxCSIDL.csidlPersonal
     End Sub 'Form1_Load
 
 #End Region

@@ -116,5 +116,24 @@ namespace Scpax.Tests
                 Assert.Equal(new[] { "Named", "copied.txt" }, Ui.Names(view));
             }
         }
+
+        [Fact]
+        public void L6_HighlightingAShellMenuItemPutsItsHintInTheStatusBar()
+        {
+            string dir = Ui.Folder("L6cs", "a.txt");
+            using (var form = new ShellList_CSharp.Form1())
+            {
+                form.Show();
+                var list = Ui.Field<AxDorraFenShList>(form, "axDorraFenShList1");
+                list.Folder.PathName = dir;
+                var view = (ListView)list.GetOcx();
+                view.Items[0].Selected = true;
+                Ui.Click(view, MouseButtons.Right, view.Items[0].Bounds.X + 5, view.Items[0].Bounds.Y + 5);
+                ContextMenuStrip menu = Ui.ShownMenu();
+                Ui.On(menu.Items[2], "OnMouseEnter", EventArgs.Empty);
+                Assert.Equal("Copies the selected items to the clipboard.", Ui.Field<StatusBar>(form, "statusBar1").Text);
+                menu.Close();
+            }
+        }
     }
 }

@@ -103,4 +103,21 @@ Public Class ShellListTests
             Assert.Equal({"Named", "copied.txt"}, Names(files))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub L6_HighlightingAShellMenuItemPutsItsHintInTheStatusBar()
+        Dim dir As String = Folder("L6vb", "a.txt")
+        Using form As New ShellList_VB.NET.Form1()
+            form.Show()
+            Dim list = Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1")
+            list.Folder.PathName = dir
+            Dim files = DirectCast(list.GetOcx(), ListView)
+            files.Items(0).Selected = True
+            Click(files, MouseButtons.Right, files.Items(0).Bounds.X + 5, files.Items(0).Bounds.Y + 5)
+            Dim menu As ContextMenuStrip = ShownMenu()
+            [On](menu.Items(2), "OnMouseEnter", EventArgs.Empty)
+            Assert.Equal("Copies the selected items to the clipboard.", Field(Of StatusBar)(form, "_StatusBar1").Text)
+            menu.Close()
+        End Using
+    End Sub
 End Class

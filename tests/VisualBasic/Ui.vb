@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports System.IO
 Imports System.Linq
 Imports System.Reflection
@@ -51,6 +52,12 @@ Friend Module Ui
         action()
         RemoveHandler menu.Popup, popup
         Return shown
+    End Function
+
+    ''' <summary>The context menu strip on screen (Mono keeps every tool strip in ToolStripManager's list).</summary>
+    Public Function ShownMenu() As ContextMenuStrip
+        Dim strips = DirectCast(GetType(ToolStripManager).GetField("toolstrips", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), List(Of WeakReference))
+        Return strips.Select(Function(r) r.Target).OfType(Of ContextMenuStrip)().Last(Function(m) m.Visible)
     End Function
 
     ''' <summary>Once a dialog with this title shows (it runs modal), hands it to answer.</summary>
