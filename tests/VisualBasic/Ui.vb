@@ -71,10 +71,4 @@ Friend Module Ui
                                End Sub
         timer.Start()
     End Sub
-
-    ''' <summary>The context menu on screen, from Mono's own list of tool strips (WinForms offers none).</summary>
-    Public Function ShownMenu() As ContextMenuStrip
-        Dim strips = CType(GetType(ToolStripManager).GetField("toolstrips", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), System.Collections.IEnumerable)
-        Return strips.Cast(Of WeakReference)().Select(Function(r) TryCast(r.Target, ContextMenuStrip)).First(Function(m) m IsNot Nothing AndAlso m.Visible)
-    End Function
 End Module
