@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Specialized;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Windows.Forms;
@@ -169,6 +170,28 @@ namespace Scpax.Tests
             {
                 Button(form, "favoritesButton");
                 Assert.Equal(new[] { "site.url" }, Ui.Names(List(form)));
+            }
+        }
+
+        [Fact]
+        public void E8_HighlightingAnItemOfTheListsOrTheTreesShellMenuShowsItsHint()
+        {
+            using (var form = Show("E8cs", "a.txt"))
+            {
+                var status = Ui.Field<StatusBar>(form, "statusBar1");
+                Select(List(form), "a.txt");
+                Rectangle item = List(form).Items[0].Bounds;
+                Ui.Click(List(form), MouseButtons.Right, item.X + 5, item.Y + 5);
+                ContextMenuStrip menu = Ui.ShownMenu();
+                Ui.On(menu.Items[3], "OnMouseEnter", EventArgs.Empty);
+                Assert.Equal("Deletes the selected items.", status.Text);
+                menu.Close();
+                Rectangle node = Tree(form).SelectedNode.Bounds;
+                Ui.Click(Tree(form), MouseButtons.Right, node.X + 5, node.Y + 5);
+                menu = Ui.ShownMenu();
+                Ui.On(menu.Items[4], "OnMouseEnter", EventArgs.Empty);
+                Assert.Equal("Shows the properties of the selected items.", status.Text);
+                menu.Close();
             }
         }
     }

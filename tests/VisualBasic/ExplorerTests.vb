@@ -150,4 +150,24 @@ Public Class ExplorerTests
             Assert.Equal(New String() {"site.url"}, Names(List(form)))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub E8_HighlightingAnItemOfTheListsOrTheTreesShellMenuShowsItsHint()
+        Using form = ShowForm("E8vb", "a.txt")
+            Dim status = Field(Of StatusBar)(form, "_StatusBar1")
+            Dim node = Tree(form).SelectedNode.Bounds
+            Click(Tree(form), MouseButtons.Right, node.X + 5, node.Y + 5)
+            Dim menu = ShownMenu()
+            [On](menu.Items(1), "OnMouseEnter", EventArgs.Empty)
+            Assert.Equal("Moves the selected items to the clipboard.", status.Text)
+            menu.Close()
+            SelectItem(List(form), "a.txt")
+            Dim item = List(form).Items(0).Bounds
+            Click(List(form), MouseButtons.Right, item.X + 5, item.Y + 5)
+            menu = ShownMenu()
+            [On](menu.Items(0), "OnMouseEnter", EventArgs.Empty)
+            Assert.Equal("Opens the selected item.", status.Text)
+            menu.Close()
+        End Using
+    End Sub
 End Class
