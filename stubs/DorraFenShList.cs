@@ -219,8 +219,9 @@ namespace welrelix.scpax.stubs
             var item = (ShellListItem)Items[e.Item];
             // Mono edits a large icon's name in a multiline box, where the Enter that ends the edit lands too.
             string name = e.Label?.Replace("\r", "").Replace("\n", "");
-            if (!Shell.Rename(item.Item, name)) return;
-            item.Item = new ShellItem(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(item.Item.Key), name));
+            ShellItem renamed = Shell.Rename(item.Item, name);
+            if (renamed == null) return;
+            item.Item = renamed;
             item.Text = name;
         }
 

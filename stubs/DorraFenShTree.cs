@@ -225,12 +225,13 @@ namespace welrelix.scpax.stubs
             base.OnAfterLabelEdit(e);
             LabelEdit = false;
             if (e.Label == null || !(e.Node is ShTreeNode node) || node.Item == null) return;
-            if (!Shell.Rename(node.Item, e.Label))
+            ShellItem renamed = Shell.Rename(node.Item, e.Label);
+            if (renamed == null)
             {
                 e.CancelEdit = true;
                 return;
             }
-            node.Item = new ShellItem(Path.Combine(Path.GetDirectoryName(node.Item.Key), e.Label));
+            node.Item = renamed;
             if (node == SelectedNode) OnAfterSelect(new TreeViewEventArgs(node));
         }
 

@@ -266,14 +266,14 @@ namespace welrelix.scpax.stubs
                 CopyTree(entry, Path.Combine(target, Path.GetFileName(entry)));
         }
 
-        /// <summary>Renames a file or folder in place; false when the name is empty or taken.</summary>
-        public static bool Rename(ShellItem item, string newName)
+        /// <summary>Renames a file or folder in place; the renamed item, or null when the name is empty or taken.</summary>
+        public static ShellItem Rename(ShellItem item, string newName)
         {
             string target = Path.Combine(Path.GetDirectoryName(item.Key), newName ?? "");
-            if (!item.IsFileSystem || string.IsNullOrEmpty(newName) || File.Exists(target) || Directory.Exists(target)) return false;
+            if (!item.IsFileSystem || string.IsNullOrEmpty(newName) || File.Exists(target) || Directory.Exists(target)) return null;
             if (Directory.Exists(item.Key)) Directory.Move(item.Key, target);
             else File.Move(item.Key, target);
-            return true;
+            return new ShellItem(target);
         }
 
         private static void ShowProperties(ShellItem item, IWin32Window owner)
