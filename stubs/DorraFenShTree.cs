@@ -126,14 +126,16 @@ namespace welrelix.scpax.stubs
             return true;
         }
 
-        /// <summary>Fills the tree afresh: the base folder's node, expanded.</summary>
+        /// <summary>Fills the tree afresh: the base folder's node, expanded; the linked list's folder, where it has a node, or else the base folder is selected.</summary>
         private void Fill()
         {
             beforeFill?.Invoke();
             BeginUpdate();
             Nodes.Clear();
-            Add(Nodes, 0, baseFolder.Item)?.Expand();
+            ShTreeNode top = Add(Nodes, 0, baseFolder.Item);
+            top?.Expand();
             EndUpdate();
+            if (!(list is DorraFenShList linked && SelectFolder(((ShellFolder)linked.Folder).Item))) SelectedNode = top;
             afterFill?.Invoke();
         }
 

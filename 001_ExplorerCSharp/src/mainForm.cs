@@ -366,6 +366,7 @@ namespace Explorer_CSharp
             // 
             this.wPropertiesMenuItem.Index = 6;
             this.wPropertiesMenuItem.Text = "P&roperties";
+            this.wPropertiesMenuItem.Click += new System.EventHandler(this.wPropertiesMenuItem_Click);
             // 
             // panel2
             // 
@@ -540,6 +541,11 @@ namespace Explorer_CSharp
     void wPasteMenuItem_Click(object sender, System.EventArgs e)
     {
       axDorraFenShList.DoCommandForFolder("paste");
+    }
+
+    void wPropertiesMenuItem_Click(object sender, System.EventArgs e)
+    {
+      axDorraFenShList.DoCommandForFolder("properties");
     }
 
     void wNewFolderMenuItem_Click(object sender, System.EventArgs e)

@@ -132,6 +132,10 @@ Public Class MainForm
         WPasteMenuItem.Enabled = If(System.Windows.Forms.Clipboard.GetDataObject()?.GetDataPresent(DataFormats.FileDrop, True), False)
     End Sub
 
+    Private Sub WPasteMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WPasteMenuItem.Click
+        AxDorraFenShList.DoCommandForFolder("paste")
+    End Sub
+
     Private Sub WPropertiesMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WPropertiesMenuItem.Click
         AxDorraFenShList.DoCommandForFolder("properties")
     End Sub

@@ -34,6 +34,9 @@ namespace Scpax.Tests
                 Ui.On(Ui.Field<CheckBox>(form, "filterNetworkCheckbox"), "OnClick", EventArgs.Empty);
                 Assert.All(shown(), names => Assert.Contains("Network", names));
                 Assert.All(shown(), names => Assert.DoesNotContain("My Computer", names));
+                Ui.Field<AxDorraFenShList>(form, "axDorraFenShList1").Folder.CSIDL = TPTxCSIDL.csidlPersonal;
+                Ui.On(Ui.Field<CheckBox>(form, "filterNetworkCheckbox"), "OnClick", EventArgs.Empty);
+                Assert.True(tree.Nodes[0].Nodes.Cast<TreeNode>().Single(n => n.Text == "My Documents").IsSelected);
             }
         }
     }

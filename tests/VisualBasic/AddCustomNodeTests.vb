@@ -25,14 +25,4 @@ Public Class AddCustomNodeTests
             Assert.True(desktop.Nodes(0).NodeFont.Bold)
         End Using
     End Sub
-
-    <Fact>
-    Public Sub WithNoNodeSelectedTheNodesGoToTheTopLevel()
-        Using form As New AddCustomNode_VB.NET.Form1()
-            form.Show()
-            ClickAllFive(form)
-            Dim view = CType(Field(Of AxDorraFenShTree)(form, "_AxDorraFenShTree1").GetOcx(), TreeView)
-            Assert.Equal(New String() {"AddChildFirst", "AddFirst", "Desktop", "Add", "Insert", "AddChild"}, Texts(view.Nodes))
-        End Using
-    End Sub
 End Class

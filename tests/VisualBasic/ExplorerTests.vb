@@ -115,7 +115,7 @@ Public Class ExplorerTests
             Clipboard.SetDataObject(data, True)
             [On](menu, "OnPopup", EventArgs.Empty)
             Assert.True(paste.Enabled)
-            Button(form, "PasteButton")
+            paste.PerformClick()
             Assert.Equal(New String() {"moved.txt"}, Names(List(form)))
             Assert.False(File.Exists(source))
         End Using

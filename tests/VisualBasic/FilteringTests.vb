@@ -23,6 +23,9 @@ Public Class FilteringTests
             [On](Field(Of CheckBox)(form, "_filterMyComputerCheckbox"), "OnClick", EventArgs.Empty)
             Assert.All(shown(), Sub(names) Assert.Contains("My Computer", names))
             Assert.All(shown(), Sub(names) Assert.DoesNotContain("Network", names))
+            Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1").Folder.CSIDL = TPTxCSIDL.csidlPersonal
+            [On](Field(Of CheckBox)(form, "_filterNetworkCheckbox"), "OnClick", EventArgs.Empty)
+            Assert.True(tree.Nodes(0).Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "My Documents").IsSelected)
         End Using
     End Sub
 End Class

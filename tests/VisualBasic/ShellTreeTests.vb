@@ -34,10 +34,13 @@ Public Class ShellTreeTests
     End Sub
 
     <Fact>
-    Public Sub TheBoldBoxMakesTheSelectedNodeBold()
+    Public Sub TheBoldBoxMakesTheSelectedNodeBoldAlsoBeforeAnyNodeIsChosen()
         Using form As New ShellTree_VB.NET.Form1()
             form.Show()
+            Tick(form, "_boldCheckBox")
+            Assert.True(Tree(form).SelectedNode.NodeFont.Bold)
             Dim node = SelectNode(Tree(form), "My Computer")
+            Assert.False(Field(Of CheckBox)(form, "_boldCheckBox").Checked)
             Tick(form, "_boldCheckBox")
             Assert.True(node.NodeFont.Bold)
         End Using
