@@ -15,6 +15,7 @@ using System;
 using System.Collections.Generic;
 using System.Drawing;
 using System.Linq;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
@@ -59,6 +60,7 @@ namespace welrelix.scpax.stubs
             Columns.Add("Type", 100);
             Columns.Add("Modified", 120);
             View = View.LargeIcon;
+            MultiSelect = false;
             AllowDrop = true;
             Shell.Changed += ShellChanged;
             Fill();
@@ -145,6 +147,17 @@ namespace welrelix.scpax.stubs
         public bool HotTrack { get => HoverSelection; set => HoverSelection = value; }
 
         public bool RowSelect { get => FullRowSelect; set => FullRowSelect = value; }
+
+        /// <summary>Off at first; turned off, it keeps only the first selected item (Mono's ListView would keep them all).</summary>
+        public new bool MultiSelect
+        {
+            get { return base.MultiSelect; }
+            set
+            {
+                base.MultiSelect = value;
+                if (!value) foreach (ListViewItem item in SelectedItems.Cast<ListViewItem>().Skip(1).ToList()) item.Selected = false;
+            }
+        }
 
         bool IPTxShList.Checkboxes { get => CheckBoxes; set => CheckBoxes = value; }
 
@@ -268,7 +281,12 @@ namespace welrelix.scpax.stubs
             int allowed = (int)(DragDropEffects.Copy | DragDropEffects.Move);
             oleStartDrag?.Invoke(null, ref allowed);
             string[] files = SelectedShellItems.Where(i => i.IsFileSystem).Select(i => i.Key).ToArray();
-            if (allowed != 0 && files.Length > 0) DoDragDrop(new DataObject(DataFormats.FileDrop, files), (DragDropEffects)allowed);
+            if (allowed == 0 || files.Length == 0) return;
+            DoDragDrop(new DataObject(DataFormats.FileDrop, files), (DragDropEffects)allowed);
+            // A Mono difference: its drag loop swallows the button's release, so Mono's ListView would
+            // still hold the dragged item as pressed (its private item_control); hand it the release.
+            if (typeof(ListView).GetField("item_control", BindingFlags.Instance | BindingFlags.NonPublic)?.GetValue(this) is Control pressed)
+                typeof(Control).GetMethod("OnMouseUp", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(pressed, new object[] { new MouseEventArgs(e.Button, 0, -1, -1, 0) });
         }
 
         protected override void OnDragEnter(DragEventArgs e)

@@ -13,7 +13,7 @@ namespace welrelix.scpax.stubs
         /// <summary>Every extension names a file; the placeholder list has one file image.</summary>
         public int GetImageIndexForExtension(string aExtension, bool aOpenImage) => Shell.FileImage;
 
-        public int GetImageIndexForFile(string aFileName, bool aOpenImage) => Shell.ImageIndex(Shell.FromPath(aFileName), aOpenImage);
+        public int GetImageIndexForFile(string aFileName, bool aOpenImage) { throw new NotSupportedException(); }
 
         public bool CSIDLEqualsIdList(int aIdList, TPTxCSIDL aCSIDL) => Shell.CSIDLEqualsIdList(aIdList, aCSIDL);
 

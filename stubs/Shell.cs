@@ -282,7 +282,7 @@ namespace welrelix.scpax.stubs
             if (item.IsFileSystem)
             {
                 var info = item.IsFolder ? (FileSystemInfo)new DirectoryInfo(item.Key) : new FileInfo(item.Key);
-                text += "\nSize: " + item.Size + " bytes\nCreated: " + info.CreationTime + "\nModified: " + info.LastWriteTime;
+                text += "\nSize: " + (item.IsFolder ? ((DirectoryInfo)info).EnumerateFiles("*", SearchOption.AllDirectories).Sum(f => f.Length) : item.Size) + " bytes\nCreated: " + info.CreationTime + "\nModified: " + info.LastWriteTime;
             }
             using (var form = new Form { Text = item.DisplayName + " Properties", FormBorderStyle = FormBorderStyle.FixedDialog, ClientSize = new Size(360, 150), StartPosition = FormStartPosition.CenterParent })
             {

@@ -100,12 +100,11 @@ namespace Scpax.Tests
         [Fact]
         public void E4_TheVerbsGoToTheTreesFolderWhenTheTreeHasFocusElseToTheSelectedItems()
         {
-            using (var form = Show("E4cs", "a.txt", "b.txt", "keep.txt"))
+            using (var form = Show("E4cs", "a.txt", "keep.txt"))
             {
                 string dir = Ui.Field<AxDorraFenShList>(form, "axDorraFenShList").Folder.PathName;
                 List(form).Focus();
                 Select(List(form), "a.txt");
-                Select(List(form), "b.txt");
                 Button(form, "deleteButton");
                 Assert.Equal(new[] { "keep.txt" }, Ui.Names(List(form)));
                 Select(List(form), "keep.txt");
@@ -141,7 +140,7 @@ namespace Scpax.Tests
         }
 
         [Fact]
-        public void E6_ARightClickOnEmptySpaceOpensTheMenuWhoseNewFolderIsNamedInTheFocusedControl()
+        public void E6_ARightClickOnEmptySpaceOpensTheMenuWithTheFoldersPropertiesAndANewFolderNamedInTheFocusedControl()
         {
             using (var form = Show("E6cs", "item.txt"))
             {
@@ -150,6 +149,10 @@ namespace Scpax.Tests
                 Assert.False(Ui.Shows(menu, () => Ui.Click(List(form), MouseButtons.Right, 300, 200)));
                 List(form).SelectedItems.Clear();
                 Assert.True(Ui.Shows(menu, () => Ui.Click(List(form), MouseButtons.Right, 300, 200)));
+                bool shown = false;
+                Ui.Answer("E6cs Properties", d => { shown = d.Controls.OfType<Label>().Single().Text.Contains("Size: 8 bytes"); d.Close(); });
+                Ui.Field<MenuItem>(form, "wPropertiesMenuItem").PerformClick();
+                Assert.True(shown);
                 List(form).Focus();
                 Ui.Field<MenuItem>(form, "wNewFolderMenuItem").PerformClick();
                 var editor = (TextBox)form.ActiveControl;

@@ -37,15 +37,22 @@ namespace Scpax.Tests
         [Fact]
         public void L2_TheBoxesSwitchHotTrackMultiselectGridLinesRowSelectAndCheckBoxes()
         {
+            string dir = Ui.Folder("L2cs", "a.txt", "b.txt");
             using (var form = new ShellList_CSharp.Form1())
             {
                 form.Show();
-                var view = (ListView)Ui.Field<AxDorraFenShList>(form, "axDorraFenShList1").GetOcx();
+                var list = Ui.Field<AxDorraFenShList>(form, "axDorraFenShList1");
+                list.Folder.PathName = dir;
+                var view = (ListView)list.GetOcx();
+                Assert.False(view.MultiSelect);
                 var boxes = new[] { "HotTrackCheckbox", "MultiselectCheckbox", "GridlinesCheckbox", "RowSelectCheckbox", "CheckBoxesCheckbox" };
                 foreach (bool on in new[] { true, false })
                 {
                     foreach (string box in boxes) Ui.Field<CheckBox>(form, box).Checked = on;
                     Assert.Equal(new[] { on, on, on, on, on }, new[] { view.HoverSelection, view.MultiSelect, view.GridLines, view.FullRowSelect, view.CheckBoxes });
+                    // Both items were selected while the box was on; clearing it keeps one.
+                    Assert.Equal(on ? 0 : 1, view.SelectedItems.Count);
+                    foreach (ListViewItem item in view.Items) item.Selected = true;
                 }
             }
         }

@@ -20,6 +20,14 @@ Public Class CustomItemsTests
                          End Function
             Assert.Equal(DragDropEffects.None, dropOn(files.Items(0)))
             Assert.Equal(DragDropEffects.Move, dropOn(files.FindItemWithText("C1vb")))
+            ' A file dragged onto a folder moves there; a click on empty space afterwards selects nothing.
+            list.Folder.PathName = Folder("C1vb-drag", "dest/", "a.txt", "b.txt")
+            Dim onItem = Function(text As String) files.PointToScreen(files.FindItemWithText(text).Bounds.Location + New Size(20, 20))
+            Press(onItem("a.txt"), onItem("dest"))
+            Assert.True(File.Exists(Path.Combine(list.Folder.PathName, "dest", "a.txt")))
+            Press(files.PointToScreen(New Point(300, 300)))
+            Assert.Equal(0, files.SelectedItems.Count)
+            list.Folder.PathName = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
             Dim allowed As Integer = -1
             AddHandler list.OnOleStartDrag, Sub(s, e)
                                                 allowed = e.aAllowedEffects

@@ -9,9 +9,8 @@ Public Class CustomMenuItemsTests
             Dim list = Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1")
             list.Folder.PathName = dir
             Dim files = DirectCast(list.GetOcx(), ListView)
-            files.Items(0).Selected = True
             files.Items(1).Selected = True
-            Dim expected = {IO.Path.Combine(dir, "a.txt"), IO.Path.Combine(dir, "b.txt")}
+            Dim expected = {IO.Path.Combine(dir, "b.txt")}
             For Each target As String In {"_listBox1", "_listBox2"}
                 Click(files, MouseButtons.Right, files.Items(1).Bounds.X + 5, files.Items(1).Bounds.Y + 5)
                 Dim menu As ContextMenuStrip = ShownMenu()

@@ -27,14 +27,23 @@ Public Class ShellListTests
 
     <Fact>
     Public Sub L2_TheBoxesSwitchHotTrackMultiselectGridLinesRowSelectAndCheckBoxes()
+        Dim dir As String = Folder("L2vb", "a.txt", "b.txt")
         Using form As New ShellList_VB.NET.Form1()
             form.Show()
-            Dim files = DirectCast(Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1").GetOcx(), ListView)
+            Dim list = Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1")
+            list.Folder.PathName = dir
+            Dim files = DirectCast(list.GetOcx(), ListView)
+            Assert.False(files.MultiSelect)
             For Each isOn As Boolean In {True, False}
                 For Each box As String In {"_HotTrackCheckbox", "_MultiselectCheckbox", "_GridlinesCheckbox", "_RowSelectCheckbox", "_CheckBoxesCheckbox"}
                     Field(Of CheckBox)(form, box).Checked = isOn
                 Next
                 Assert.Equal({isOn, isOn, isOn, isOn, isOn}, {files.HoverSelection, files.MultiSelect, files.GridLines, files.FullRowSelect, files.CheckBoxes})
+                ' Both items were selected while the box was on; clearing it keeps one.
+                Assert.Equal(If(isOn, 0, 1), files.SelectedItems.Count)
+                For Each item As ListViewItem In files.Items
+                    item.Selected = True
+                Next
             Next
         End Using
     End Sub

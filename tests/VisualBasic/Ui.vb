@@ -60,6 +60,46 @@ Friend Module Ui
         Return strips.Select(Function(r) r.Target).OfType(Of ContextMenuStrip)().Last(Function(m) m.Visible)
     End Function
 
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (name As IntPtr) As IntPtr
+    Private Declare Function XFlush Lib "libX11.so.6" (display As IntPtr) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (display As IntPtr) As Integer
+    Private Declare Function XTestFakeMotionEvent Lib "libXtst.so.6" (display As IntPtr, screen As Integer, x As Integer, y As Integer, delay As ULong) As Integer
+    Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (display As IntPtr, button As UInteger, press As Boolean, delay As ULong) As Integer
+
+    ''' <summary>
+    ''' Plays the real left button through the X server (XTest), as the user's hand does it: pressed at the
+    ''' first screen point, moved on through the others, released at the last; this thread pumps meanwhile.
+    ''' </summary>
+    Public Sub Press(ParamArray points As Point())
+        Dim hand As New Threading.Thread(
+            Sub()
+                Dim display = XOpenDisplay(IntPtr.Zero)
+                Dim moveTo = Sub(p As Point)
+                                 XTestFakeMotionEvent(display, -1, p.X, p.Y, 0)
+                                 XFlush(display)
+                                 Threading.Thread.Sleep(100)
+                             End Sub
+                moveTo(points(0))
+                XTestFakeButtonEvent(display, 1, True, 0)
+                For i = 1 To points.Length - 1
+                    For [step] = 1 To 8
+                        moveTo(New Point(points(i - 1).X + (points(i).X - points(i - 1).X) * [step] \ 8, points(i - 1).Y + (points(i).Y - points(i - 1).Y) * [step] \ 8))
+                    Next
+                Next
+                Threading.Thread.Sleep(300)
+                XTestFakeButtonEvent(display, 1, False, 0)
+                XFlush(display)
+                Threading.Thread.Sleep(500)
+                XCloseDisplay(display)
+            End Sub)
+        hand.Start()
+        Do While hand.IsAlive
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Once a dialog with this title shows (it runs modal), hands it to answer.</summary>
     Public Sub Answer(title As String, answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 100}
