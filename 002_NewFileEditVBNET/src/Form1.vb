@@ -15,8 +15,8 @@ Partial Public Class Form1
 	Private IsCreatingNewFile As Boolean ' true if creating new file
 	Private NewFileName As String ' full path name of file we're creating
 	''' <summary>
-	''' Starts at 0 for each form instance, so the first file is NewFile1. A file left from an
-	''' earlier run makes the next create throw.
+	''' Starts at 0 for each form instance, so the first file is NewFile1. A name that is already
+	''' taken, e.g. by a file left from an earlier run, is skipped.
 	''' </summary>
 	Private FileNumber As Integer ' required to create unique file names
 
@@ -45,10 +45,10 @@ Partial Public Class Form1
 			' is found. See OnAfterAddItem() for the other half of this algorithm.
 
 			IsCreatingNewFile = true 'indicate we're in the middle of creating a file
-			FileNumber += 1 'increment ensures unique file name
-			NewFileName = System.IO.Path.Combine(AxDorraFenShList1.Folder.PathName, "NewFile" + FileNumber.ToString())
-			' CreateNew throws if the file already exists, skipping Refresh(). FileNumber
-			' stays advanced, so the next click tries the next number.
+			Do
+				FileNumber += 1 'increment ensures unique file name
+				NewFileName = System.IO.Path.Combine(AxDorraFenShList1.Folder.PathName, "NewFile" + FileNumber.ToString())
+			Loop While System.IO.File.Exists(NewFileName) OrElse System.IO.Directory.Exists(NewFileName)
 			Dim fs As System.IO.FileStream = New System.IO.FileStream(NewFileName, System.IO.FileMode.CreateNew)
 			fs.Close 'create a new file
 
@@ -59,9 +59,6 @@ Partial Public Class Form1
 
 			DirectCast(AxDorraFenShList1.GetOcx(), welrelix.scpax.interop.IPTxShList).Refresh()
 		Finally
-			' The handler only acts while this flag is true, so an OnAfterAddItem raised after
-			' Refresh() returns is ignored and the new item is not edited.
-			IsCreatingNewFile = false
 			AxDorraFenShList1.DynamicRefresh = true 'enable editing
 		End Try
 	End Sub
@@ -85,6 +82,7 @@ Partial Public Class Form1
 
 			' Now, edit that sucker!
 			e.aItem.EditText
+			IsCreatingNewFile = false 'found it, which may be after Refresh() returned
 		End If
 	End Sub
 

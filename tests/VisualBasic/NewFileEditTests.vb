@@ -3,7 +3,7 @@ Imports welrelix.scpax
 
 Public Class NewFileEditTests
     <Fact>
-    Public Sub N1_TheButtonMakesNewFileNAndEditsItsNameAndATakenNameFailsThatClickOnly()
+    Public Sub N1_TheButtonMakesNewFileNAndEditsItsNameSkippingATakenName()
         Dim dir As String = Folder("N1vb", "NewFile2")
         Using form As New NewFileEdit_VB.NET.Form1()
             form.Show()
@@ -15,10 +15,24 @@ Public Class NewFileEditTests
             Dim editor = DirectCast(form.ActiveControl, TextBox)
             Assert.Equal("NewFile1", editor.Text)
             [On](editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-            Assert.Throws(Of IOException)(Sub() button.PerformClick())
             button.PerformClick()
             Assert.Equal("NewFile3", DirectCast(form.ActiveControl, TextBox).Text)
             Assert.Equal({"NewFile1", "NewFile2", "NewFile3"}, Names(DirectCast(list.GetOcx(), ListView)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub N1_ANewFileTheListAddsOnlyAfterTheClickIsStillEdited()
+        Dim dir As String = Folder("N1late")
+        Using form As New NewFileEdit_VB.NET.Form1()
+            form.Show()
+            Dim list = Field(Of AxDorraFenShList)(form, "_AxDorraFenShList1")
+            list.Folder.PathName = dir
+            list.FileFilter = "*.txt"
+            Field(Of Button)(form, "_button1").PerformClick()
+            Assert.Empty(Names(DirectCast(list.GetOcx(), ListView)))
+            list.FileFilter = ""
+            Assert.Equal("NewFile1", DirectCast(form.ActiveControl, TextBox).Text)
         End Using
     End Sub
 End Class
