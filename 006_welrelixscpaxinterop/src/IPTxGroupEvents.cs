@@ -141,7 +141,7 @@ namespace welrelix.scpax.interop
             {
                 // The count is taken before removal. The loop breaks right after the first match,
                 // so it never indexes past the shrunken list.
-                int num = m_aEventSinkHelpers.Count;
+                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (int i = 0; i < num; i++)
                 {
                     IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -198,7 +198,7 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers.Count;
+                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (int i = 0; i < num; i++)
                 {
                     IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -248,7 +248,7 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers.Count;
+                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (int i = 0; i < num; i++)
                 {
                     IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -298,7 +298,7 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers.Count;
+                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (int i = 0; i < num; i++)
                 {
                     IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -347,7 +347,7 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers.Count;
+                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (int i = 0; i < num; i++)
                 {
                     IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];

@@ -104,7 +104,7 @@ namespace welrelix.scpax.interop
 				// Count is a snapshot taken before any removal. It stays valid for the loop
 				// because the loop breaks right after the single RemoveAt, so no index past the
 				// shrunken end is read.
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -196,7 +196,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -270,7 +270,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -344,7 +344,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -418,7 +418,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -492,7 +492,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -566,7 +566,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -640,7 +640,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -714,7 +714,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -788,7 +788,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -862,7 +862,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -936,7 +936,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1010,7 +1010,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1084,7 +1084,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1158,7 +1158,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1232,7 +1232,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1306,7 +1306,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1380,7 +1380,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1454,7 +1454,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1528,7 +1528,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1602,7 +1602,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1676,7 +1676,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1750,7 +1750,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1824,7 +1824,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1898,7 +1898,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -1972,7 +1972,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2046,7 +2046,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2120,7 +2120,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2194,7 +2194,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2268,7 +2268,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2342,7 +2342,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)
@@ -2416,7 +2416,7 @@ namespace welrelix.scpax.interop
 			try 
 			{ 
 				int Count;
-				Count = m_aEventSinkHelpers.Count;
+				Count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 
 				// search the ArrayList for our handler 
 				for(int i = 0;(i < Count);(i )++)

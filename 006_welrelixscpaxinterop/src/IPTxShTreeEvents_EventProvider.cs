@@ -111,7 +111,7 @@ namespace welrelix.scpax.interop
             {
                 // The count is read before any removal. That is safe because the loop breaks right
                 // after RemoveAt, so indexes shifted by the removal are never read.
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -185,7 +185,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -248,7 +248,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -311,7 +311,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -374,7 +374,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -437,7 +437,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -500,7 +500,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -563,7 +563,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -626,7 +626,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -688,7 +688,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -750,7 +750,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -813,7 +813,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -876,7 +876,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -938,7 +938,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1001,7 +1001,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1064,7 +1064,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1127,7 +1127,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1189,7 +1189,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1252,7 +1252,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1315,7 +1315,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1377,7 +1377,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1439,7 +1439,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1502,7 +1502,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1564,7 +1564,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1626,7 +1626,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1688,7 +1688,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1751,7 +1751,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1813,7 +1813,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1876,7 +1876,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -1938,7 +1938,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);
@@ -2001,7 +2001,7 @@ namespace welrelix.scpax.interop
             System.Threading.Monitor.Enter(this);
             try
             {
-                int count = m_aEventSinkHelpers.Count;
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
                 for (
                 int i = 0;
                 (i < count);

@@ -82,7 +82,7 @@ namespace welrelix.scpax.interop
         {
           // The count is taken before RemoveAt, so cnt==1 below means the list has just become
           // empty.
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShFolderBrowseDlgEvents_SinkHelper tmp = (IPTxShFolderBrowseDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -120,7 +120,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShFolderBrowseDlgEvents_SinkHelper tmp = (IPTxShFolderBrowseDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -153,7 +153,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShFolderBrowseDlgEvents_SinkHelper tmp = (IPTxShFolderBrowseDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -272,7 +272,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -309,7 +309,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -342,7 +342,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -375,7 +375,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -408,7 +408,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -441,7 +441,7 @@ namespace welrelix.scpax.interop
       {
         lock(this)
         {
-          int cnt = m_aEventSinkHelpers.Count;
+          int cnt = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
           for(int i=0; i < cnt; i++)
           {
             IPTxShOpenSaveDlgEvents_SinkHelper tmp = (IPTxShOpenSaveDlgEvents_SinkHelper)m_aEventSinkHelpers[i];
