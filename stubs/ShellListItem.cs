@@ -87,7 +87,7 @@ namespace welrelix.scpax.stubs
         public IEnumerator GetEnumerator() { throw new NotSupportedException(); }
         IPTxShListItem IPTxShListItems.this[int Index] => throw new NotSupportedException();
         IPTxShListItem IPTxShListItems.get_Item(int Index) { throw new NotSupportedException(); }
-        public void Delete(int aIndexIndex) { throw new NotSupportedException(); }
+        public void Delete(int aIndex) { throw new NotSupportedException(); }
     }
 
     /// <summary>The items a shell menu was opened on, to enumerate.</summary>

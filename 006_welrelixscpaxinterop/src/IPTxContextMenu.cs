@@ -10,7 +10,7 @@ namespace welrelix.scpax.interop
     /// </summary>
     [ComImport]
     [Guid("C8E24C44-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType(0x1040)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IPTxContextMenu
     {
         [DispId(1)]

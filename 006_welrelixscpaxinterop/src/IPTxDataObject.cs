@@ -10,7 +10,7 @@ namespace welrelix.scpax.interop
     /// </summary>
     [ComImport]
     [Guid("C8E24C43-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType(0x10c0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     public interface IPTxDataObject
     {
         [DispId(1)]

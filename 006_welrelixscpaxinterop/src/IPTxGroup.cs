@@ -7,7 +7,7 @@ namespace welrelix.scpax.interop
 {
     [ComImport]
     [Guid("C8E24C24-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType(0x10d0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual | TypeLibTypeFlags.FHidden)]
     [DefaultMember("_ObjectDefault")]
     public interface IPTxGroup
     {

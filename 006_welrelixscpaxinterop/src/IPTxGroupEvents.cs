@@ -29,9 +29,7 @@ namespace welrelix.scpax.interop
             if (m_OnMouseUpDelegate != null)
             {
                 m_OnMouseUpDelegate(aButton, aShift, ax, ay);
-                return;
             }
-            return;
         }
 
         public void OnMouseMove(short aButton, short aShift, float ax, float ay)
@@ -39,9 +37,7 @@ namespace welrelix.scpax.interop
             if (m_OnMouseMoveDelegate != null)
             {
                 m_OnMouseMoveDelegate(aButton, aShift, ax, ay);
-                return;
             }
-            return;
         }
 
         public void OnMouseDown(short aButton, short aShift, float ax, float ay)
@@ -49,9 +45,7 @@ namespace welrelix.scpax.interop
             if (m_OnMouseDownDelegate != null)
             {
                 m_OnMouseDownDelegate(aButton, aShift, ax, ay);
-                return;
             }
-            return;
         }
 
         public void OnDblClick()
@@ -59,9 +53,7 @@ namespace welrelix.scpax.interop
             if (m_OnDblClickDelegate != null)
             {
                 m_OnDblClickDelegate();
-                return;
             }
-            return;
         }
 
         public void OnClick()
@@ -69,9 +61,7 @@ namespace welrelix.scpax.interop
             if (m_OnClickDelegate != null)
             {
                 m_OnClickDelegate();
-                return;
             }
-            return;
         }
 
         internal IPTxGroupEvents_SinkHelper()
@@ -97,7 +87,7 @@ namespace welrelix.scpax.interop
         /// </summary>
         private void Init()
         {
-            UCOMIConnectionPoint ucomiConnectionPoint;
+            UCOMIConnectionPoint connectionPoint;
             // The array must stay exactly 16 bytes, or Guid(byte[]) throws ArgumentException.
             Guid connectionPointGuid = new Guid(new byte[]
 		{
@@ -105,10 +95,9 @@ namespace welrelix.scpax.interop
 			209,17,129,160,0,0,
 			33,85,147,129
 		});
-            m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out ucomiConnectionPoint);
-            m_ConnectionPoint = ucomiConnectionPoint;
+            m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
-            return;
         }
 
         public void add_OnMouseUp(IPTxGroupEvents_OnMouseUpEventHandler value)
@@ -123,16 +112,15 @@ namespace welrelix.scpax.interop
                 {
                     Init();
                 }
-                IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = new IPTxGroupEvents_SinkHelper();
+                IPTxGroupEvents_SinkHelper sinkHelper = new IPTxGroupEvents_SinkHelper();
                 int dwCookie = 0;
                 // Advise runs before the sink is stored. If it throws, the sink is never added to
                 // the list.
-                m_ConnectionPoint.Advise(iDorraFenGroupEvents_SinkHelper, out dwCookie);
-                iDorraFenGroupEvents_SinkHelper.m_dwCookie = dwCookie;
-                iDorraFenGroupEvents_SinkHelper.m_OnMouseUpDelegate = value;
-                m_aEventSinkHelpers.Add(iDorraFenGroupEvents_SinkHelper);
+                m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_OnMouseUpDelegate = value;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
-            return;
         }
 
         public void remove_OnMouseUp(IPTxGroupEvents_OnMouseUpEventHandler value)
@@ -141,22 +129,22 @@ namespace welrelix.scpax.interop
             {
                 // The count is taken before removal. The loop breaks right after the first match,
                 // so it never indexes past the shrunken list.
-                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
-                for (int i = 0; i < num; i++)
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
+                for (int i = 0; i < count; i++)
                 {
-                    IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    IPTxGroupEvents_SinkHelper sinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
                     // Delegate equality compares target and method, so a new delegate wrapping the
                     // same method on the same object still matches. If nothing matches, nothing is
                     // removed.
-                    if (iDorraFenGroupEvents_SinkHelper.m_OnMouseUpDelegate != null && iDorraFenGroupEvents_SinkHelper.m_OnMouseUpDelegate.Equals(value) != false)
+                    if (sinkHelper.m_OnMouseUpDelegate != null && sinkHelper.m_OnMouseUpDelegate.Equals(value))
                     {
                         // The sink leaves the list before Unadvise, so the list no longer holds it
                         // even if Unadvise throws.
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(iDorraFenGroupEvents_SinkHelper.m_dwCookie);
-                        // num is the count before removal, so num <= 1 means the list is now
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                        // count was taken before removal, so count <= 1 means the list is now
                         // empty. Clearing both fields makes the next add_ call run Init again.
-                        if (num <= 1)
+                        if (count <= 1)
                         {
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -165,7 +153,6 @@ namespace welrelix.scpax.interop
                     }
                 }
             }
-            return;
         }
 
         /// <summary>
@@ -180,14 +167,13 @@ namespace welrelix.scpax.interop
                 {
                     Init();
                 }
-                IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = new IPTxGroupEvents_SinkHelper();
+                IPTxGroupEvents_SinkHelper sinkHelper = new IPTxGroupEvents_SinkHelper();
                 int dwCookie = 0;
-                m_ConnectionPoint.Advise(iDorraFenGroupEvents_SinkHelper, out dwCookie);
-                iDorraFenGroupEvents_SinkHelper.m_dwCookie = dwCookie;
-                iDorraFenGroupEvents_SinkHelper.m_OnMouseMoveDelegate = value;
-                m_aEventSinkHelpers.Add(iDorraFenGroupEvents_SinkHelper);
+                m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_OnMouseMoveDelegate = value;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
-            return;
         }
 
         /// <summary>
@@ -198,15 +184,15 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
-                for (int i = 0; i < num; i++)
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
+                for (int i = 0; i < count; i++)
                 {
-                    IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
-                    if (iDorraFenGroupEvents_SinkHelper.m_OnMouseMoveDelegate != null && iDorraFenGroupEvents_SinkHelper.m_OnMouseMoveDelegate.Equals(value) != false)
+                    IPTxGroupEvents_SinkHelper sinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    if (sinkHelper.m_OnMouseMoveDelegate != null && sinkHelper.m_OnMouseMoveDelegate.Equals(value))
                     {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(iDorraFenGroupEvents_SinkHelper.m_dwCookie);
-                        if (num <= 1)
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                        if (count <= 1)
                         {
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -215,7 +201,6 @@ namespace welrelix.scpax.interop
                     }
                 }
             }
-            return;
         }
 
         /// <summary>
@@ -230,14 +215,13 @@ namespace welrelix.scpax.interop
                 {
                     Init();
                 }
-                IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = new IPTxGroupEvents_SinkHelper();
+                IPTxGroupEvents_SinkHelper sinkHelper = new IPTxGroupEvents_SinkHelper();
                 int dwCookie = 0;
-                m_ConnectionPoint.Advise(iDorraFenGroupEvents_SinkHelper, out dwCookie);
-                iDorraFenGroupEvents_SinkHelper.m_dwCookie = dwCookie;
-                iDorraFenGroupEvents_SinkHelper.m_OnMouseDownDelegate = value;
-                m_aEventSinkHelpers.Add(iDorraFenGroupEvents_SinkHelper);
+                m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_OnMouseDownDelegate = value;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
-            return;
         }
 
         /// <summary>
@@ -248,15 +232,15 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
-                for (int i = 0; i < num; i++)
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
+                for (int i = 0; i < count; i++)
                 {
-                    IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
-                    if (iDorraFenGroupEvents_SinkHelper.m_OnMouseDownDelegate != null && iDorraFenGroupEvents_SinkHelper.m_OnMouseDownDelegate.Equals(value) != false)
+                    IPTxGroupEvents_SinkHelper sinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    if (sinkHelper.m_OnMouseDownDelegate != null && sinkHelper.m_OnMouseDownDelegate.Equals(value))
                     {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(iDorraFenGroupEvents_SinkHelper.m_dwCookie);
-                        if (num <= 1)
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                        if (count <= 1)
                         {
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -265,7 +249,6 @@ namespace welrelix.scpax.interop
                     }
                 }
             }
-            return;
         }
 
         /// <summary>
@@ -280,14 +263,13 @@ namespace welrelix.scpax.interop
                 {
                     Init();
                 }
-                IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = new IPTxGroupEvents_SinkHelper();
+                IPTxGroupEvents_SinkHelper sinkHelper = new IPTxGroupEvents_SinkHelper();
                 int dwCookie = 0;
-                m_ConnectionPoint.Advise(iDorraFenGroupEvents_SinkHelper, out dwCookie);
-                iDorraFenGroupEvents_SinkHelper.m_dwCookie = dwCookie;
-                iDorraFenGroupEvents_SinkHelper.m_OnDblClickDelegate = value;
-                m_aEventSinkHelpers.Add(iDorraFenGroupEvents_SinkHelper);
+                m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_OnDblClickDelegate = value;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
-            return;
         }
 
         /// <summary>
@@ -298,15 +280,15 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
-                for (int i = 0; i < num; i++)
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
+                for (int i = 0; i < count; i++)
                 {
-                    IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
-                    if (iDorraFenGroupEvents_SinkHelper.m_OnDblClickDelegate != null && iDorraFenGroupEvents_SinkHelper.m_OnDblClickDelegate.Equals(value) != false)
+                    IPTxGroupEvents_SinkHelper sinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    if (sinkHelper.m_OnDblClickDelegate != null && sinkHelper.m_OnDblClickDelegate.Equals(value))
                     {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(iDorraFenGroupEvents_SinkHelper.m_dwCookie);
-                        if (num <= 1)
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                        if (count <= 1)
                         {
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -315,7 +297,6 @@ namespace welrelix.scpax.interop
                     }
                 }
             }
-            return;
         }
 
         /// <summary>
@@ -330,14 +311,13 @@ namespace welrelix.scpax.interop
                 {
                     Init();
                 }
-                IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = new IPTxGroupEvents_SinkHelper();
+                IPTxGroupEvents_SinkHelper sinkHelper = new IPTxGroupEvents_SinkHelper();
                 int dwCookie = 0;
-                m_ConnectionPoint.Advise(iDorraFenGroupEvents_SinkHelper, out dwCookie);
-                iDorraFenGroupEvents_SinkHelper.m_dwCookie = dwCookie;
-                iDorraFenGroupEvents_SinkHelper.m_OnClickDelegate = value;
-                m_aEventSinkHelpers.Add(iDorraFenGroupEvents_SinkHelper);
+                m_ConnectionPoint.Advise(sinkHelper, out dwCookie);
+                sinkHelper.m_dwCookie = dwCookie;
+                sinkHelper.m_OnClickDelegate = value;
+                m_aEventSinkHelpers.Add(sinkHelper);
             }
-            return;
         }
 
         /// <summary>
@@ -347,15 +327,15 @@ namespace welrelix.scpax.interop
         {
             lock (this)
             {
-                int num = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
-                for (int i = 0; i < num; i++)
+                int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
+                for (int i = 0; i < count; i++)
                 {
-                    IPTxGroupEvents_SinkHelper iDorraFenGroupEvents_SinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
-                    if (iDorraFenGroupEvents_SinkHelper.m_OnClickDelegate != null && iDorraFenGroupEvents_SinkHelper.m_OnClickDelegate.Equals(value) != false)
+                    IPTxGroupEvents_SinkHelper sinkHelper = (IPTxGroupEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    if (sinkHelper.m_OnClickDelegate != null && sinkHelper.m_OnClickDelegate.Equals(value))
                     {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(iDorraFenGroupEvents_SinkHelper.m_dwCookie);
-                        if (num <= 1)
+                        m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                        if (count <= 1)
                         {
                             m_ConnectionPoint = null;
                             m_aEventSinkHelpers = null;
@@ -364,7 +344,6 @@ namespace welrelix.scpax.interop
                     }
                 }
             }
-            return;
         }
 
         /// <summary>
@@ -389,7 +368,7 @@ namespace welrelix.scpax.interop
     /// mouse events.
     /// </summary>
     [ComImport]
-    [TypeLibType(0x1080)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible)]
     [Guid("C8E24C25-E2CA-11D1-81A0-000021559381")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IPTxGroupEvents

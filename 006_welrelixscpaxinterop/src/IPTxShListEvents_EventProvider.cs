@@ -36,7 +36,7 @@ namespace welrelix.scpax.interop
 			m_ConnectionPointContainer.FindConnectionPoint(ref gEventSourceGuid, out pLocalPoint);
 
 			// set the event source 
-			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint)(pLocalPoint);
+			m_ConnectionPoint = pLocalPoint;
 
 			// The list is created after the lookup, so a failed lookup leaves both fields null and
 			// the next add starts again from scratch. Each Init starts a new, empty list.
@@ -115,7 +115,7 @@ namespace welrelix.scpax.interop
 					// skips them and only OnAfterCheck sinks are compared. Delegate Equals matches
 					// on target and method, so a separately created delegate for the same object
 					// and method finds the earlier subscription.
-					if ( (tempSinkHelper.m_OnAfterCheckDelegate != null) && (((tempSinkHelper.m_OnAfterCheckDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterCheckDelegate != null) && tempSinkHelper.m_OnAfterCheckDelegate.Equals(handler))
 					{
 						// The sink leaves the list before Unadvise runs. If Unadvise throws, the
 						// list no longer refers to the sink and its cookie is not tried again.
@@ -203,7 +203,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeCheckDelegate != null) && (((tempSinkHelper.m_OnBeforeCheckDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeCheckDelegate != null) && tempSinkHelper.m_OnBeforeCheckDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -277,7 +277,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnOleCompleteDragDelegate != null) && (((tempSinkHelper.m_OnOleCompleteDragDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnOleCompleteDragDelegate != null) && tempSinkHelper.m_OnOleCompleteDragDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -351,7 +351,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnOleGiveFeedbackDelegate != null) && (((tempSinkHelper.m_OnOleGiveFeedbackDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnOleGiveFeedbackDelegate != null) && tempSinkHelper.m_OnOleGiveFeedbackDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -425,7 +425,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnOleStartDragDelegate != null) && (((tempSinkHelper.m_OnOleStartDragDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnOleStartDragDelegate != null) && tempSinkHelper.m_OnOleStartDragDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -499,7 +499,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnOleDragDropDelegate != null) && (((tempSinkHelper.m_OnOleDragDropDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnOleDragDropDelegate != null) && tempSinkHelper.m_OnOleDragDropDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -573,7 +573,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnOleDragOverDelegate != null) && (((tempSinkHelper.m_OnOleDragOverDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnOleDragOverDelegate != null) && tempSinkHelper.m_OnOleDragOverDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -647,7 +647,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnItemContextMenuDelegate != null) && (((tempSinkHelper.m_OnItemContextMenuDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnItemContextMenuDelegate != null) && tempSinkHelper.m_OnItemContextMenuDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -721,7 +721,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterShellMenuSelectionDelegate != null) && (((tempSinkHelper.m_OnAfterShellMenuSelectionDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterShellMenuSelectionDelegate != null) && tempSinkHelper.m_OnAfterShellMenuSelectionDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -795,7 +795,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeShellMenuPopupDelegate != null) && (((tempSinkHelper.m_OnBeforeShellMenuPopupDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeShellMenuPopupDelegate != null) && tempSinkHelper.m_OnBeforeShellMenuPopupDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -869,7 +869,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterFillDelegate != null) && (((tempSinkHelper.m_OnAfterFillDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterFillDelegate != null) && tempSinkHelper.m_OnAfterFillDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -943,7 +943,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeFillDelegate != null) && (((tempSinkHelper.m_OnBeforeFillDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeFillDelegate != null) && tempSinkHelper.m_OnBeforeFillDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1017,7 +1017,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeOpenDelegate != null) && (((tempSinkHelper.m_OnBeforeOpenDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeOpenDelegate != null) && tempSinkHelper.m_OnBeforeOpenDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1091,7 +1091,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterStateChangeDelegate != null) && (((tempSinkHelper.m_OnAfterStateChangeDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterStateChangeDelegate != null) && tempSinkHelper.m_OnAfterStateChangeDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1165,7 +1165,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeStateChangeDelegate != null) && (((tempSinkHelper.m_OnBeforeStateChangeDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeStateChangeDelegate != null) && tempSinkHelper.m_OnBeforeStateChangeDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1239,7 +1239,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterSelectionChangeDelegate != null) && (((tempSinkHelper.m_OnAfterSelectionChangeDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterSelectionChangeDelegate != null) && tempSinkHelper.m_OnAfterSelectionChangeDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1313,7 +1313,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeSelectionChangeDelegate != null) && (((tempSinkHelper.m_OnBeforeSelectionChangeDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeSelectionChangeDelegate != null) && tempSinkHelper.m_OnBeforeSelectionChangeDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1387,7 +1387,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnFolderChangedDelegate != null) && (((tempSinkHelper.m_OnFolderChangedDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnFolderChangedDelegate != null) && tempSinkHelper.m_OnFolderChangedDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1461,7 +1461,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnPopupHintDelegate != null) && (((tempSinkHelper.m_OnPopupHintDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnPopupHintDelegate != null) && tempSinkHelper.m_OnPopupHintDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1535,7 +1535,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnDeleteItemDelegate != null) && (((tempSinkHelper.m_OnDeleteItemDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnDeleteItemDelegate != null) && tempSinkHelper.m_OnDeleteItemDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1609,7 +1609,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnMouseUpDelegate != null) && (((tempSinkHelper.m_OnMouseUpDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnMouseUpDelegate != null) && tempSinkHelper.m_OnMouseUpDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1683,7 +1683,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnMouseMoveDelegate != null) && (((tempSinkHelper.m_OnMouseMoveDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnMouseMoveDelegate != null) && tempSinkHelper.m_OnMouseMoveDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1757,7 +1757,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnMouseDownDelegate != null) && (((tempSinkHelper.m_OnMouseDownDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnMouseDownDelegate != null) && tempSinkHelper.m_OnMouseDownDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1831,7 +1831,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterLabelEditDelegate != null) && (((tempSinkHelper.m_OnAfterLabelEditDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterLabelEditDelegate != null) && tempSinkHelper.m_OnAfterLabelEditDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1905,7 +1905,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeLabelEditDelegate != null) && (((tempSinkHelper.m_OnBeforeLabelEditDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeLabelEditDelegate != null) && tempSinkHelper.m_OnBeforeLabelEditDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -1979,7 +1979,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnKeyPressDelegate != null) && (((tempSinkHelper.m_OnKeyPressDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnKeyPressDelegate != null) && tempSinkHelper.m_OnKeyPressDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2053,7 +2053,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnKeyUpDelegate != null) && (((tempSinkHelper.m_OnKeyUpDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnKeyUpDelegate != null) && tempSinkHelper.m_OnKeyUpDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2127,7 +2127,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnKeyDownDelegate != null) && (((tempSinkHelper.m_OnKeyDownDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnKeyDownDelegate != null) && tempSinkHelper.m_OnKeyDownDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2201,7 +2201,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnDblClickDelegate != null) && (((tempSinkHelper.m_OnDblClickDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnDblClickDelegate != null) && tempSinkHelper.m_OnDblClickDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2275,7 +2275,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnClickDelegate != null) && (((tempSinkHelper.m_OnClickDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnClickDelegate != null) && tempSinkHelper.m_OnClickDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2349,7 +2349,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnAfterAddItemDelegate != null) && (((tempSinkHelper.m_OnAfterAddItemDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnAfterAddItemDelegate != null) && tempSinkHelper.m_OnAfterAddItemDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 
@@ -2423,7 +2423,7 @@ namespace welrelix.scpax.interop
 				{
 					IPTxShListEvents_SinkHelper tempSinkHelper = (IPTxShListEvents_SinkHelper)(m_aEventSinkHelpers[i]);
 
-					if ( (tempSinkHelper.m_OnBeforeAddItemDelegate != null) && (((tempSinkHelper.m_OnBeforeAddItemDelegate).Equals(handler))==true))
+					if ( (tempSinkHelper.m_OnBeforeAddItemDelegate != null) && tempSinkHelper.m_OnBeforeAddItemDelegate.Equals(handler))
 					{
 						m_aEventSinkHelpers.RemoveAt(i);
 

@@ -54,10 +54,10 @@ namespace welrelix.scpax.interop
         /// Each On* method copies nothing and adds nothing: it forwards its arguments unchanged to
         /// the matching delegate field, and does nothing at all when that field is null.
         /// </summary>
-        public void OnAfterCheck(welrelix.scpax.interop.IPTxShListItem a, bool b)
+        public void OnAfterCheck(welrelix.scpax.interop.IPTxShListItem aCheckItem, bool aOldCheckState)
         {
             if (m_OnAfterCheckDelegate != null)
-                m_OnAfterCheckDelegate(a, b);
+                m_OnAfterCheckDelegate(aCheckItem, aOldCheckState);
         }
 
         /// <summary>
@@ -65,71 +65,71 @@ namespace welrelix.scpax.interop
         /// what the caller sees afterwards. With no handler attached it comes back exactly as it
         /// was passed in.
         /// </summary>
-        public void OnBeforeCheck(welrelix.scpax.interop.IPTxShListItem a, bool b, ref bool c)
+        public void OnBeforeCheck(welrelix.scpax.interop.IPTxShListItem aCheckItem, bool aNewCheckState, ref bool aAllowCheck)
         {
             // The field is read twice, once for the test and once for the call, so a handler
             // cleared between the two reads would make the call on null.
             if (m_OnBeforeCheckDelegate != null)
-                m_OnBeforeCheckDelegate(a, b, ref c);
+                m_OnBeforeCheckDelegate(aCheckItem, aNewCheckState, ref aAllowCheck);
         }
 
         /// <summary>
         /// Every ref argument in this class follows the same rule: the handler may overwrite it,
         /// and when no handler is attached the value passed in is returned unchanged.
         /// </summary>
-        public void OnOleCompleteDrag(ref int a)
+        public void OnOleCompleteDrag(ref int aEffect)
         {
             if (m_OnOleCompleteDragDelegate != null)
-                m_OnOleCompleteDragDelegate(ref a);
+                m_OnOleCompleteDragDelegate(ref aEffect);
         }
 
-        public void OnOleGiveFeedback(ref int a, ref bool b)
+        public void OnOleGiveFeedback(ref int aEffect, ref bool aDefaultCursors)
         {
             if (m_OnOleGiveFeedbackDelegate != null)
-                m_OnOleGiveFeedbackDelegate(ref a, ref b);
+                m_OnOleGiveFeedbackDelegate(ref aEffect, ref aDefaultCursors);
         }
 
-        public void OnOleStartDrag(welrelix.scpax.interop.IPTxDataObject a, ref int b)
+        public void OnOleStartDrag(welrelix.scpax.interop.IPTxDataObject AData, ref int aAllowedEffects)
         {
             if (m_OnOleStartDragDelegate != null)
-                m_OnOleStartDragDelegate(a, ref b);
+                m_OnOleStartDragDelegate(AData, ref aAllowedEffects);
         }
 
         /// <summary>
         /// The by-value arguments are passed as given; only the ref ones can carry a result back to
         /// the caller.
         /// </summary>
-        public void OnOleDragDrop(welrelix.scpax.interop.IPTxDataObject a, ref int b, ref short c, ref short d, float e, float f)
+        public void OnOleDragDrop(welrelix.scpax.interop.IPTxDataObject AData, ref int aEffect, ref short aButton, ref short aShift, float ax, float ay)
         {
             if (m_OnOleDragDropDelegate != null)
-                m_OnOleDragDropDelegate(a, ref b, ref c, ref d, e, f);
+                m_OnOleDragDropDelegate(AData, ref aEffect, ref aButton, ref aShift, ax, ay);
         }
 
-        public void OnOleDragOver(welrelix.scpax.interop.IPTxDataObject a, ref int b, ref short c, ref short d, float e, float f, short g)
+        public void OnOleDragOver(welrelix.scpax.interop.IPTxDataObject AData, ref int aEffect, ref short aButton, ref short aShift, float ax, float ay, short aState)
         {
             if (m_OnOleDragOverDelegate != null)
-                m_OnOleDragOverDelegate(a, ref b, ref c, ref d, e, f, g);
+                m_OnOleDragOverDelegate(AData, ref aEffect, ref aButton, ref aShift, ax, ay, aState);
         }
 
-        public void OnItemContextMenu(welrelix.scpax.interop.IPTxShListItem a, float b, float c, ref bool d)
+        public void OnItemContextMenu(welrelix.scpax.interop.IPTxShListItem aItem, float ax, float ay, ref bool aCancelDefaultMenu)
         {
             if (m_OnItemContextMenuDelegate != null)
-                m_OnItemContextMenuDelegate(a, b, c, ref d);
+                m_OnItemContextMenuDelegate(aItem, ax, ay, ref aCancelDefaultMenu);
         }
 
-        public void OnAfterShellMenuSelection(welrelix.scpax.interop.IPTxShListSearch a, int b, ref bool c)
+        public void OnAfterShellMenuSelection(welrelix.scpax.interop.IPTxShListSearch aSelectedItems, int aSelectedMenuItemId, ref bool aCancelDefaultBehaviour)
         {
             if (m_OnAfterShellMenuSelectionDelegate != null)
-                m_OnAfterShellMenuSelectionDelegate(a, b, ref c);
+                m_OnAfterShellMenuSelectionDelegate(aSelectedItems, aSelectedMenuItemId, ref aCancelDefaultBehaviour);
         }
 
         /// <summary>
         /// Of the four arguments, only the last is ref and can be changed by the handler.
         /// </summary>
-        public void OnBeforeShellMenuPopup(welrelix.scpax.interop.DorraFenContextMenu a, welrelix.scpax.interop.IPTxShListSearch b, int c, ref bool d)
+        public void OnBeforeShellMenuPopup(welrelix.scpax.interop.DorraFenContextMenu aMenu, welrelix.scpax.interop.IPTxShListSearch aSelectedItems, int aNextCustomMenuId, ref bool aCancelMenu)
         {
             if (m_OnBeforeShellMenuPopupDelegate != null)
-                m_OnBeforeShellMenuPopupDelegate(a, b, c, ref d);
+                m_OnBeforeShellMenuPopupDelegate(aMenu, aSelectedItems, aNextCustomMenuId, ref aCancelMenu);
         }
 
         public void OnAfterFill()
@@ -144,34 +144,34 @@ namespace welrelix.scpax.interop
                 m_OnBeforeFillDelegate();
         }
 
-        public void OnBeforeOpen(ref bool a)
+        public void OnBeforeOpen(ref bool aHandled)
         {
             if (m_OnBeforeOpenDelegate != null)
-                m_OnBeforeOpenDelegate(ref a);
+                m_OnBeforeOpenDelegate(ref aHandled);
         }
 
-        public void OnAfterStateChange(welrelix.scpax.interop.IPTxShListItem a)
+        public void OnAfterStateChange(welrelix.scpax.interop.IPTxShListItem aItem)
         {
             if (m_OnAfterStateChangeDelegate != null)
-                m_OnAfterStateChangeDelegate(a);
+                m_OnAfterStateChangeDelegate(aItem);
         }
 
-        public void OnBeforeStateChange(welrelix.scpax.interop.IPTxShListItem a, ref bool b)
+        public void OnBeforeStateChange(welrelix.scpax.interop.IPTxShListItem aItem, ref bool aCancel)
         {
             if (m_OnBeforeStateChangeDelegate != null)
-                m_OnBeforeStateChangeDelegate(a, ref b);
+                m_OnBeforeStateChangeDelegate(aItem, ref aCancel);
         }
 
-        public void OnAfterSelectionChange(welrelix.scpax.interop.IPTxShListItem a)
+        public void OnAfterSelectionChange(welrelix.scpax.interop.IPTxShListItem aItem)
         {
             if (m_OnAfterSelectionChangeDelegate != null)
-                m_OnAfterSelectionChangeDelegate(a);
+                m_OnAfterSelectionChangeDelegate(aItem);
         }
 
-        public void OnBeforeSelectionChange(welrelix.scpax.interop.IPTxShListItem a, ref bool b)
+        public void OnBeforeSelectionChange(welrelix.scpax.interop.IPTxShListItem aItem, ref bool aCancel)
         {
             if (m_OnBeforeSelectionChangeDelegate != null)
-                m_OnBeforeSelectionChangeDelegate(a, ref b);
+                m_OnBeforeSelectionChangeDelegate(aItem, ref aCancel);
         }
 
         public void OnFolderChanged()
@@ -180,34 +180,34 @@ namespace welrelix.scpax.interop
                 m_OnFolderChangedDelegate();
         }
 
-        public void OnPopupHint(string a)
+        public void OnPopupHint(string aHint)
         {
             if (m_OnPopupHintDelegate != null)
-                m_OnPopupHintDelegate(a);
+                m_OnPopupHintDelegate(aHint);
         }
 
-        public void OnDeleteItem(welrelix.scpax.interop.IPTxShListItem a)
+        public void OnDeleteItem(welrelix.scpax.interop.IPTxShListItem aItem)
         {
             if (m_OnDeleteItemDelegate != null)
-                m_OnDeleteItemDelegate(a);
+                m_OnDeleteItemDelegate(aItem);
         }
 
-        public void OnMouseUp(short a, short b, float c, float d)
+        public void OnMouseUp(short aButton, short aShift, float ax, float ay)
         {
             if (m_OnMouseUpDelegate != null)
-                m_OnMouseUpDelegate(a, b, c, d);
+                m_OnMouseUpDelegate(aButton, aShift, ax, ay);
         }
 
-        public void OnMouseMove(short a, short b, float c, float d)
+        public void OnMouseMove(short aButton, short aShift, float ax, float ay)
         {
             if (m_OnMouseMoveDelegate != null)
-                m_OnMouseMoveDelegate(a, b, c, d);
+                m_OnMouseMoveDelegate(aButton, aShift, ax, ay);
         }
 
-        public void OnMouseDown(short a, short b, float c, float d)
+        public void OnMouseDown(short aButton, short aShift, float ax, float ay)
         {
             if (m_OnMouseDownDelegate != null)
-                m_OnMouseDownDelegate(a, b, c, d);
+                m_OnMouseDownDelegate(aButton, aShift, ax, ay);
         }
 
         /// <summary>
@@ -215,41 +215,41 @@ namespace welrelix.scpax.interop
         /// set the flag. When no handler is attached, both come back exactly as they were passed
         /// in.
         /// </summary>
-        public void OnAfterLabelEdit(welrelix.scpax.interop.IPTxShListItem a, ref string b, ref bool c)
+        public void OnAfterLabelEdit(welrelix.scpax.interop.IPTxShListItem aItem, ref string aNewLabel, ref bool aCancel)
         {
             if (m_OnAfterLabelEditDelegate != null)
-                m_OnAfterLabelEditDelegate(a, ref b, ref c);
+                m_OnAfterLabelEditDelegate(aItem, ref aNewLabel, ref aCancel);
         }
 
-        public void OnBeforeLabelEdit(welrelix.scpax.interop.IPTxShListItem a, ref bool b)
+        public void OnBeforeLabelEdit(welrelix.scpax.interop.IPTxShListItem aItem, ref bool aCancel)
         {
             if (m_OnBeforeLabelEditDelegate != null)
-                m_OnBeforeLabelEditDelegate(a, ref b);
+                m_OnBeforeLabelEditDelegate(aItem, ref aCancel);
         }
 
         /// <summary>
         /// The key value is ref here, so a handler can replace it before the caller reads it back.
         /// </summary>
-        public void OnKeyPress(ref short a)
+        public void OnKeyPress(ref short aKeyAscii)
         {
             if (m_OnKeyPressDelegate != null)
-                m_OnKeyPressDelegate(ref a);
+                m_OnKeyPressDelegate(ref aKeyAscii);
         }
 
         /// <summary>
         /// Only the first argument is ref; the second is passed by value, so changes to it inside
         /// the handler are not returned.
         /// </summary>
-        public void OnKeyUp(ref short a, short b)
+        public void OnKeyUp(ref short aKeyCode, short aShift)
         {
             if (m_OnKeyUpDelegate != null)
-                m_OnKeyUpDelegate(ref a, b);
+                m_OnKeyUpDelegate(ref aKeyCode, aShift);
         }
 
-        public void OnKeyDown(ref short a, short b)
+        public void OnKeyDown(ref short aKeyCode, short aShift)
         {
             if (m_OnKeyDownDelegate != null)
-                m_OnKeyDownDelegate(ref a, b);
+                m_OnKeyDownDelegate(ref aKeyCode, aShift);
         }
 
         public void OnDblClick()
@@ -264,16 +264,16 @@ namespace welrelix.scpax.interop
                 m_OnClickDelegate();
         }
 
-        public void OnAfterAddItem(welrelix.scpax.interop.IPTxShListItem a)
+        public void OnAfterAddItem(welrelix.scpax.interop.IPTxShListItem aItem)
         {
             if (m_OnAfterAddItemDelegate != null)
-                m_OnAfterAddItemDelegate(a);
+                m_OnAfterAddItemDelegate(aItem);
         }
 
-        public void OnBeforeAddItem(welrelix.scpax.interop.IPTxShListItem a, ref bool b)
+        public void OnBeforeAddItem(welrelix.scpax.interop.IPTxShListItem aItem, ref bool aCancel)
         {
             if (m_OnBeforeAddItemDelegate != null)
-                m_OnBeforeAddItemDelegate(a, ref b);
+                m_OnBeforeAddItemDelegate(aItem, ref aCancel);
         }
 
         /// <summary>

@@ -33,7 +33,7 @@ namespace welrelix.scpax.interop
             System.Runtime.InteropServices.UCOMIConnectionPoint pCP = null;
             // These 16 bytes are the identifier of the outgoing interface whose connection point
             // is requested. Changing any byte makes the container look up a different interface.
-            System.Guid tmp_guid = new System.Guid(new byte[] {
+            System.Guid connectionPointGuid = new System.Guid(new byte[] {
                 0x41,
                 0x4c,
                 0xe2,
@@ -53,8 +53,8 @@ namespace welrelix.scpax.interop
             // The identifier is passed by ref to match the interop signature. A failing result
             // comes back as an exception, which leaves m_ConnectionPoint null so the next add
             // retries Init.
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out pCP);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pCP));
+            m_ConnectionPointContainer.FindConnectionPoint(ref connectionPointGuid, out pCP);
+            m_ConnectionPoint = pCP;
             // The list is created only after the lookup succeeds. It is new on each Init, because
             // the last removal sets it to null.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -84,7 +84,7 @@ namespace welrelix.scpax.interop
                 int tempCookie = 0;
                 // Advise runs before the helper is added to the list. If Advise throws, nothing is
                 // recorded and the finally block still releases the lock.
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 // The cookie is the only handle Unadvise accepts, so it must be kept with the
                 // helper it belongs to.
                 eventSinkHelper.m_dwCookie = tempCookie;
@@ -164,7 +164,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnOleCompleteDragDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -228,7 +228,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnOleGiveFeedbackDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -291,7 +291,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnOleStartDragDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -354,7 +354,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnOleDragDropDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -417,7 +417,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnOleDragOverDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -480,7 +480,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnNodeContextMenuDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -543,7 +543,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterShellMenuSelectionDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -606,7 +606,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeShellMenuPopupDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -668,7 +668,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterFillDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -730,7 +730,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeFillDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -793,7 +793,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterSelChangeDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -856,7 +856,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeSelChangeDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -918,7 +918,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnPopupHintDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -981,7 +981,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterAddItemDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1044,7 +1044,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeAddItemDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1107,7 +1107,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnDblClickDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1169,7 +1169,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnClickDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1232,7 +1232,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnMouseUpDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1295,7 +1295,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnMouseMoveDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1357,7 +1357,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnMouseDownDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1419,7 +1419,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnKeyPressDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1482,7 +1482,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnKeyUpDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1544,7 +1544,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnKeyDownDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1606,7 +1606,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnDeleteNodeDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1668,7 +1668,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterExpandDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1731,7 +1731,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeExpandDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1793,7 +1793,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterCollapseDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1856,7 +1856,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeCollapseDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1918,7 +1918,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnAfterLabelEditDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);
@@ -1981,7 +1981,7 @@ namespace welrelix.scpax.interop
                 }
                 welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper eventSinkHelper = new welrelix.scpax.interop.IPTxShTreeEvents_SinkHelper();
                 int tempCookie = 0;
-                m_ConnectionPoint.Advise(((object)(eventSinkHelper)), out tempCookie);
+                m_ConnectionPoint.Advise(eventSinkHelper, out tempCookie);
                 eventSinkHelper.m_dwCookie = tempCookie;
                 eventSinkHelper.m_OnBeforeLabelEditDelegate = newDel;
                 m_aEventSinkHelpers.Add(eventSinkHelper);

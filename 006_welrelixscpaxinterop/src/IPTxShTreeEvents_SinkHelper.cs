@@ -92,12 +92,11 @@ namespace welrelix.scpax.interop
 		/// Every callback below follows one pattern: forward the arguments unchanged to the
 		/// attached handler, or do nothing when none is attached.
 		/// </summary>
-		public void OnAfterCheck(IPTxShTreeNode a, bool b)
+		public void OnAfterCheck(IPTxShTreeNode aCheckNode, bool aOldCheckState)
 		{
 			if (m_OnAfterCheckDelegate != null)
 			{
-				m_OnAfterCheckDelegate(a, b);
-				return;
+				m_OnAfterCheckDelegate(aCheckNode, aOldCheckState);
 			}
 		}
 
@@ -105,30 +104,27 @@ namespace welrelix.scpax.interop
 		/// The value passed by ref lets the handler report a result back to the native control; if
 		/// no handler is attached, the value is left as the control sent it.
 		/// </summary>
-		public void OnOleCompleteDrag(ref int a)
+		public void OnOleCompleteDrag(ref int aEffect)
 		{
 			if (m_OnOleCompleteDragDelegate != null)
 			{
-				m_OnOleCompleteDragDelegate(ref a);
-				return;
+				m_OnOleCompleteDragDelegate(ref aEffect);
 			}
 		}
 
-		public void OnOleGiveFeedback(ref int a, ref bool b)
+		public void OnOleGiveFeedback(ref int aEffect, ref bool aDefaultCursors)
 		{
 			if (m_OnOleGiveFeedbackDelegate != null)
 			{
-				m_OnOleGiveFeedbackDelegate(ref a, ref b);
-				return;
+				m_OnOleGiveFeedbackDelegate(ref aEffect, ref aDefaultCursors);
 			}
 		}
 
-		public void OnOleStartDrag(IPTxDataObject a, ref int b)
+		public void OnOleStartDrag(IPTxDataObject AData, ref int aAllowedEffects)
 		{
 			if (m_OnOleStartDragDelegate != null)
 			{
-				m_OnOleStartDragDelegate(a, ref b);
-				return;
+				m_OnOleStartDragDelegate(AData, ref aAllowedEffects);
 			}
 		}
 
@@ -136,42 +132,38 @@ namespace welrelix.scpax.interop
 		/// The ref arguments carry values the handler may change for the control to read
 		/// afterwards; the float pair is passed through as received.
 		/// </summary>
-		public void OnOleDragDrop(IPTxDataObject a, ref int b, ref short c, ref short d, float e, float f)
+		public void OnOleDragDrop(IPTxDataObject AData, ref int aEffect, ref short aButton, ref short aShift, float ax, float ay)
 		{
 			if (m_OnOleDragDropDelegate != null)
 			{
-				m_OnOleDragDropDelegate(a, ref b, ref c, ref d, e, f);
-				return;
+				m_OnOleDragDropDelegate(AData, ref aEffect, ref aButton, ref aShift, ax, ay);
 			}
 		}
 
-		public void OnOleDragOver(IPTxDataObject a, ref int b, ref short c, ref short d, float e, float f, short g)
+		public void OnOleDragOver(IPTxDataObject AData, ref int aEffect, ref short aButton, ref short aShift, float ax, float ay, short aState)
 		{
 			if (m_OnOleDragOverDelegate != null)
 			{
-				m_OnOleDragOverDelegate(a, ref b, ref c, ref d, e, f, g);
-				return;
+				m_OnOleDragOverDelegate(AData, ref aEffect, ref aButton, ref aShift, ax, ay, aState);
 			}
 		}
 
 		/// <summary>
 		/// The handler may set the ref flag, and the control reads it back after the call returns.
 		/// </summary>
-		public void OnNodeContextMenu(IPTxShTreeNode a, float b, float c, ref bool d)
+		public void OnNodeContextMenu(IPTxShTreeNode aNode, float ax, float ay, ref bool aCancelDefaultMenu)
 		{
 			if (m_OnNodeContextMenuDelegate != null)
 			{
-				m_OnNodeContextMenuDelegate(a, b, c, ref d);
-				return;
+				m_OnNodeContextMenuDelegate(aNode, ax, ay, ref aCancelDefaultMenu);
 			}
 		}
 
-		public void OnAfterShellMenuSelection(IPTxShTreeNode a, int b, ref bool c)
+		public void OnAfterShellMenuSelection(IPTxShTreeNode aSelectedNode, int aSelectedMenuId, ref bool aCancelDefaultBehaviour)
 		{
 			if (m_OnAfterShellMenuSelectionDelegate != null)
 			{
-				m_OnAfterShellMenuSelectionDelegate(a, b, ref c);
-				return;
+				m_OnAfterShellMenuSelectionDelegate(aSelectedNode, aSelectedMenuId, ref aCancelDefaultBehaviour);
 			}
 		}
 
@@ -179,12 +171,11 @@ namespace welrelix.scpax.interop
 		/// The menu, node and int are forwarded as received; only the ref flag can carry a result
 		/// back to the control.
 		/// </summary>
-		public void OnBeforeShellMenuPopup(DorraFenContextMenu a, IPTxShTreeNode b, int c, ref bool d)
+		public void OnBeforeShellMenuPopup(DorraFenContextMenu aMenu, IPTxShTreeNode aSelectedNode, int aNextCustomMenuId, ref bool aCancelMenu)
 		{
 			if (m_OnBeforeShellMenuPopupDelegate != null)
 			{
-				m_OnBeforeShellMenuPopupDelegate(a, b, c, ref d);
-				return;
+				m_OnBeforeShellMenuPopupDelegate(aMenu, aSelectedNode, aNextCustomMenuId, ref aCancelMenu);
 			}
 		}
 
@@ -193,7 +184,6 @@ namespace welrelix.scpax.interop
 			if (m_OnAfterFillDelegate != null)
 			{
 				m_OnAfterFillDelegate();
-				return;
 			}
 		}
 
@@ -202,16 +192,14 @@ namespace welrelix.scpax.interop
 			if (m_OnBeforeFillDelegate != null)
 			{
 				m_OnBeforeFillDelegate();
-				return;
 			}
 		}
 
-		public void OnAfterSelChange(IPTxShTreeNode a)
+		public void OnAfterSelChange(IPTxShTreeNode aSelectedNode)
 		{
 			if (m_OnAfterSelChangeDelegate != null)
 			{
-				m_OnAfterSelChangeDelegate(a);
-				return;
+				m_OnAfterSelChangeDelegate(aSelectedNode);
 			}
 		}
 
@@ -219,43 +207,39 @@ namespace welrelix.scpax.interop
 		/// When no handler is attached, an out flag goes back as false, and every ref argument
 		/// in this class goes back to the control exactly as it arrived.
 		/// </summary>
-		public void OnBeforeSelChange(IPTxShTreeNode a, out bool b)
+		public void OnBeforeSelChange(IPTxShTreeNode aNodeToSelect, out bool aCancel)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnBeforeSelChangeDelegate != null)
 			{
 				// The handler takes this flag as out, so it must assign it and cannot read the
 				// value the control passed in; whatever it assigns goes back to the control.
-				m_OnBeforeSelChangeDelegate(a, out b);
-				return;
+				m_OnBeforeSelChangeDelegate(aNodeToSelect, out aCancel);
 			}
 		}
 
-		public void OnPopupHint(string a)
+		public void OnPopupHint(string aHint)
 		{
 			if (m_OnPopupHintDelegate != null)
 			{
-				m_OnPopupHintDelegate(a);
-				return;
+				m_OnPopupHintDelegate(aHint);
 			}
 		}
 
-		public void OnAfterAddItem(IPTxShTreeNode a)
+		public void OnAfterAddItem(IPTxShTreeNode aNode)
 		{
 			if (m_OnAfterAddItemDelegate != null)
 			{
-				m_OnAfterAddItemDelegate(a);
-				return;
+				m_OnAfterAddItemDelegate(aNode);
 			}
 		}
 
-		public void OnBeforeAddItem(IPTxShTreeNode a, out bool b)
+		public void OnBeforeAddItem(IPTxShTreeNode aNode, out bool aCancel)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnBeforeAddItemDelegate != null)
 			{
-				m_OnBeforeAddItemDelegate(a, out b);
-				return;
+				m_OnBeforeAddItemDelegate(aNode, out aCancel);
 			}
 		}
 
@@ -264,7 +248,6 @@ namespace welrelix.scpax.interop
 			if (m_OnDblClickDelegate != null)
 			{
 				m_OnDblClickDelegate();
-				return;
 			}
 		}
 
@@ -273,34 +256,30 @@ namespace welrelix.scpax.interop
 			if (m_OnClickDelegate != null)
 			{
 				m_OnClickDelegate();
-				return;
 			}
 		}
 
-		public void OnMouseUp(short a, short b, float c, float d)
+		public void OnMouseUp(short aButton, short aShift, float ax, float ay)
 		{
 			if (m_OnMouseUpDelegate != null)
 			{
-				m_OnMouseUpDelegate(a, b, c, d);
-				return;
+				m_OnMouseUpDelegate(aButton, aShift, ax, ay);
 			}
 		}
 
-		public void OnMouseMove(short a, short b, float c, float d)
+		public void OnMouseMove(short aButton, short aShift, float ax, float ay)
 		{
 			if (m_OnMouseMoveDelegate != null)
 			{
-				m_OnMouseMoveDelegate(a, b, c, d);
-				return;
+				m_OnMouseMoveDelegate(aButton, aShift, ax, ay);
 			}
 		}
 
-		public void OnMouseDown(short a, short b, float c, float d)
+		public void OnMouseDown(short aButton, short aShift, float ax, float ay)
 		{
 			if (m_OnMouseDownDelegate != null)
 			{
-				m_OnMouseDownDelegate(a, b, c, d);
-				return;
+				m_OnMouseDownDelegate(aButton, aShift, ax, ay);
 			}
 		}
 
@@ -308,21 +287,19 @@ namespace welrelix.scpax.interop
 		/// The key code is passed by ref, so the handler may change it before the control goes on
 		/// handling the key.
 		/// </summary>
-		public void OnKeyPress(ref short a)
+		public void OnKeyPress(ref short aKeyAscii)
 		{
 			if (m_OnKeyPressDelegate != null)
 			{
-				m_OnKeyPressDelegate(ref a);
-				return;
+				m_OnKeyPressDelegate(ref aKeyAscii);
 			}
 		}
 
-		public void OnKeyUp(ref short a, short b)
+		public void OnKeyUp(ref short aKeyCode, short aShift)
 		{
 			if (m_OnKeyUpDelegate != null)
 			{
-				m_OnKeyUpDelegate(ref a, b);
-				return;
+				m_OnKeyUpDelegate(ref aKeyCode, aShift);
 			}
 		}
 
@@ -330,81 +307,73 @@ namespace welrelix.scpax.interop
 		/// Only the first argument is by ref and can be changed by the handler; the second is
 		/// passed by value.
 		/// </summary>
-		public void OnKeyDown(ref short a, short b)
+		public void OnKeyDown(ref short aKeyCode, short aShift)
 		{
 			if (m_OnKeyDownDelegate != null)
 			{
-				m_OnKeyDownDelegate(ref a, b);
-				return;
+				m_OnKeyDownDelegate(ref aKeyCode, aShift);
 			}
 		}
 
-		public void OnDeleteNode(IPTxShTreeNode a)
+		public void OnDeleteNode(IPTxShTreeNode aNode)
 		{
 			if (m_OnDeleteNodeDelegate != null)
 			{
-				m_OnDeleteNodeDelegate(a);
-				return;
+				m_OnDeleteNodeDelegate(aNode);
 			}
 		}
 
-		public void OnAfterExpand(IPTxShTreeNode a)
+		public void OnAfterExpand(IPTxShTreeNode aNode)
 		{
 			if (m_OnAfterExpandDelegate != null)
 			{
-				m_OnAfterExpandDelegate(a);
-				return;
+				m_OnAfterExpandDelegate(aNode);
 			}
 		}
 
-		public void OnBeforeExpand(IPTxShTreeNode a, out bool b)
+		public void OnBeforeExpand(IPTxShTreeNode aNode, out bool aCancel)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnBeforeExpandDelegate != null)
 			{
-				m_OnBeforeExpandDelegate(a, out b);
-				return;
+				m_OnBeforeExpandDelegate(aNode, out aCancel);
 			}
 		}
 
-		public void OnAfterCollapse(IPTxShTreeNode a)
+		public void OnAfterCollapse(IPTxShTreeNode aNode)
 		{
 			if (m_OnAfterCollapseDelegate != null)
 			{
-				m_OnAfterCollapseDelegate(a);
-				return;
+				m_OnAfterCollapseDelegate(aNode);
 			}
 		}
 
-		public void OnBeforeCollapse(IPTxShTreeNode a, out bool b)
+		public void OnBeforeCollapse(IPTxShTreeNode aNode, out bool aCancel)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnBeforeCollapseDelegate != null)
 			{
-				m_OnBeforeCollapseDelegate(a, out b);
-				return;
+				m_OnBeforeCollapseDelegate(aNode, out aCancel);
 			}
 		}
 
-		public void OnAfterLabelEdit(IPTxShTreeNode a, out bool b, ref string c)
+		public void OnAfterLabelEdit(IPTxShTreeNode aNode, out bool aCancel, ref string aNewString)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnAfterLabelEditDelegate != null)
 			{
 				// The flag goes to the handler as out, so the handler must set it, while the label
 				// string goes as ref, so the handler sees the edited text and may replace it.
-				m_OnAfterLabelEditDelegate(a, out b, ref c);
-				return;
+				m_OnAfterLabelEditDelegate(aNode, out aCancel, ref aNewString);
 			}
 		}
 
-		public void OnBeforeLabelEdit(IPTxShTreeNode a, out bool b)
+		public void OnBeforeLabelEdit(IPTxShTreeNode aNode, out bool aCancel)
 		{
-			b = false;
+			aCancel = false;
 			if (m_OnBeforeLabelEditDelegate != null)
 			{
-				m_OnBeforeLabelEditDelegate(a, out b);
-				return;
+				m_OnBeforeLabelEditDelegate(aNode, out aCancel);
 			}
 		}
 

@@ -7,7 +7,7 @@ namespace welrelix.scpax.interop {
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Reflection.DefaultMemberAttribute("_ObjectDefault")]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C29-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShCombo {
         
         [global::System.Runtime.InteropServices.DispIdAttribute(-552)]
@@ -51,14 +51,14 @@ namespace welrelix.scpax.interop {
     }
 
     /// <summary>
-    /// This is the control's event source. Flags 4224 make it dispatchable and non-extensible but
-    /// not dual. InterfaceType 2 makes it a pure dispinterface, so events arrive by DispId rather
+    /// This is the control's event source. Its TypeLibType flags make it dispatchable and non-extensible but
+    /// not dual. InterfaceIsIDispatch makes it a pure dispinterface, so events arrive by DispId rather
     /// than by slot. That is why the member order here does not have to follow the DispId order.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C2A-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4224)))]
-    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible)]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface IPTxShComboEvents {
         
         /// <summary>
@@ -151,18 +151,18 @@ namespace welrelix.scpax.interop {
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Reflection.DefaultMemberAttribute("_ObjectDefault")]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C27-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShComboItem {
         
         /// <summary>
         /// DispId 0 is the value member, returned when the item object itself is read as a value.
-        /// TypeLibFunc 64 hides it from type browsers, but it still holds its vtable slot and must
+        /// TypeLibFunc FHidden hides it from type browsers, but it still holds its vtable slot and must
         /// stay first.
         /// </summary>
         [global::System.Runtime.InteropServices.DispIdAttribute(0)]
         object _ObjectDefault {
             [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-            [global::System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
+            [global::System.Runtime.InteropServices.TypeLibFuncAttribute(global::System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
             [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)]
             get;
         }
@@ -297,7 +297,7 @@ namespace welrelix.scpax.interop {
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C28-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShComboItems : global::System.Collections.IEnumerable {
         
         /// <summary>
@@ -309,7 +309,7 @@ namespace welrelix.scpax.interop {
         [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalCookie="", MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler" +
             ", CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-        [global::System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(64)))]
+        [global::System.Runtime.InteropServices.TypeLibFuncAttribute(global::System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         global::System.Collections.IEnumerator GetEnumerator();
         
         /// <summary>
@@ -353,7 +353,7 @@ namespace welrelix.scpax.interop {
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Reflection.DefaultMemberAttribute("IdList")]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C20-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShFolder {
         
         [global::System.Runtime.InteropServices.DispIdAttribute(0)]
@@ -418,7 +418,7 @@ namespace welrelix.scpax.interop {
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C2E-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShFolderBrowseDlg {
         
         [global::System.Runtime.InteropServices.DispIdAttribute(-552)]
@@ -459,13 +459,13 @@ namespace welrelix.scpax.interop {
     }
 
     /// <summary>
-    /// This is the dialog's event dispinterface (InterfaceType 2, flags 4224). Its events are
+    /// This is the dialog's event dispinterface (InterfaceIsIDispatch, dispatchable and non-extensible). Its events are
     /// matched by DispIds 1 to 3 alone.
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C2F-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4224)))]
-    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(((short)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible)]
+    [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface IPTxShFolderBrowseDlgEvents {
         
         [global::System.Runtime.InteropServices.DispIdAttribute(1)]
@@ -554,7 +554,7 @@ namespace welrelix.scpax.interop {
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C21-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4304)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual | global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public interface IPTxShHitTestInfo {
         
         [global::System.Runtime.InteropServices.DispIdAttribute(1)]
@@ -636,7 +636,7 @@ namespace welrelix.scpax.interop {
     /// </summary>
     [global::System.Runtime.InteropServices.ComImport()]
     [global::System.Runtime.InteropServices.GuidAttribute("C8E24C30-E2CA-11D1-81A0-000021559381")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4288)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | global::System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IPTxShLink {
         
         /// <summary>

@@ -6,7 +6,7 @@ using System.Runtime.InteropServices;
 namespace welrelix.scpax.interop
 {
     [ComImport]
-    [TypeLibType(0x10c0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [Guid("C8E24C45-E2CA-11D1-81A0-000021559381")]
     public interface IPTxMenuItem
     {
@@ -129,7 +129,7 @@ namespace welrelix.scpax.interop
     /// IEnumerator, which lets foreach walk the items.
     /// </summary>
     [ComImport]
-    [TypeLibType(0x10c0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [Guid("C8E24C46-E2CA-11D1-81A0-000021559381")]
     public interface IPTxMenuItems : IEnumerable
     {

@@ -180,12 +180,12 @@ namespace welrelix.scpax.interop {
 
     /// <summary>IPTxShListItem Interface</summary>
     [Guid("C8E24C32-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType((short)0x10C0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [DefaultMember("_ObjectDefault")]
     [ComImport]
     public interface IPTxShListItem {
         /// <summary>
-        /// The interface is dual (TypeLibType 0x10C0 combines the dual, nonextensible and
+        /// The interface is dual (its TypeLibType combines the dual, nonextensible and
         /// dispatchable flags). Without an InterfaceType attribute, early-bound calls go through
         /// the vtable, so members must keep this declaration order. Moving, adding or removing one
         /// shifts every later slot, and calls then reach the wrong native method. This hidden
@@ -200,7 +200,7 @@ namespace welrelix.scpax.interop {
             [return: MarshalAs(UnmanagedType.Struct)]
             [DispId(0x0)]
             [MethodImpl(MethodImplOptions.InternalCall)]
-            [TypeLibFunc((short)0x40)]
+            [TypeLibFunc(TypeLibFuncFlags.FHidden)]
             get;
         }
 
@@ -486,14 +486,14 @@ namespace welrelix.scpax.interop {
 
     /// <summary>IPTxShListItems Interface</summary>
     [Guid("C8E24C33-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType((short)0x10C0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IPTxShListItems : IEnumerable {
         /// <summary>Returns an enumerator for this collection</summary>
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(-4)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         new IEnumerator GetEnumerator();
 
         /// <summary>Returns the number of items in the collection</summary>
@@ -514,11 +514,11 @@ namespace welrelix.scpax.interop {
         {
             // IndexerName gives C# callers this[] syntax while the metadata name stays
             // ControlDefault. DispId 0 makes it the collection's default member, and TypeLibFunc
-            // 0x40 hides it from type browsers. get_Item (DispId 0x4) is a separate slot with the
+            // FHidden hides it from type browsers. get_Item (DispId 0x4) is a separate slot with the
             // same doc comment, so both must stay declared where they are.
             [return: MarshalAs(UnmanagedType.Interface)]
             [MethodImpl(MethodImplOptions.InternalCall)]
-            [TypeLibFunc((short)0x40)]
+            [TypeLibFunc(TypeLibFuncFlags.FHidden)]
             [DispId(0x0)]
             get;
         }
@@ -538,18 +538,18 @@ namespace welrelix.scpax.interop {
         /// <summary>Deletes the item having the given index</summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x5)]
-        void Delete([In] int aIndexIndex);
+        void Delete([In] int aIndex);
     }
 
     /// <summary>IPTxShListSearch Interface</summary>
     [Guid("C8E24C31-E2CA-11D1-81A0-000021559381")]
-    [TypeLibType((short)0x10C0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IPTxShListSearch : IEnumerable {
         /// <summary>Returns an enumerator for this collection</summary>
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(-4)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
 
@@ -677,7 +677,7 @@ namespace welrelix.scpax.interop {
     /// <summary>IPTxShOpenSaveDlg Interface</summary>
     [Guid("C8E24C38-E2CA-11D1-81A0-000021559381")]
     [DefaultMember("_ObjectDefault")]
-    [TypeLibType((short)0x10C0)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IPTxShOpenSaveDlg {
         /// <summary>Displays the version/copyright dialog box</summary>

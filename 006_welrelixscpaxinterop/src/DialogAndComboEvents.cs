@@ -68,8 +68,8 @@ namespace welrelix.scpax.interop
           IPTxShFolderBrowseDlgEvents_SinkHelper tmpSinkHelper = new IPTxShFolderBrowseDlgEvents_SinkHelper();
           // Advise comes before the helper is filled in and stored. If Advise throws, the list is
           // left unchanged.
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnSelectionChangedDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -110,8 +110,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShFolderBrowseDlgEvents_SinkHelper tmpSinkHelper = new IPTxShFolderBrowseDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnFormCloseDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -143,8 +143,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShFolderBrowseDlgEvents_SinkHelper tmpSinkHelper = new IPTxShFolderBrowseDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnFormShowDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -262,8 +262,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnHelpDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -299,8 +299,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnTypeChangedDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -332,8 +332,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnSelectionChangedDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -365,8 +365,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnFolderChangedDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -398,8 +398,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnFormCloseDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -431,8 +431,8 @@ namespace welrelix.scpax.interop
         {
           if(m_ConnectionPoint == null) { Init(); }
           IPTxShOpenSaveDlgEvents_SinkHelper tmpSinkHelper = new IPTxShOpenSaveDlgEvents_SinkHelper();
-          int idx; m_ConnectionPoint.Advise(tmpSinkHelper, out idx);
-          tmpSinkHelper.m_dwCookie = idx;
+          int cookie; m_ConnectionPoint.Advise(tmpSinkHelper, out cookie);
+          tmpSinkHelper.m_dwCookie = cookie;
           tmpSinkHelper.m_OnFormShowDelegate = value;
           m_aEventSinkHelpers.Add(tmpSinkHelper);
         }

@@ -7,7 +7,7 @@ namespace welrelix.scpax.interop
     
     
     [ComImport()]
-    [TypeLibTypeAttribute(4288)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [DefaultMemberAttribute("_ObjectDefault")]
     [GuidAttribute("C8E24C34-E2CA-11D1-81A0-000021559381")]
     public interface IPTxShList
@@ -80,7 +80,7 @@ namespace welrelix.scpax.interop
     
     [ComImport()]
     [GuidAttribute("C8E24C36-E2CA-11D1-81A0-000021559381")]
-    [TypeLibTypeAttribute(((short)(4288)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     public interface IPTxShListColumn
     {
         
@@ -169,14 +169,14 @@ namespace welrelix.scpax.interop
     
     [ComImport()]
     [GuidAttribute("C8E24C37-E2CA-11D1-81A0-000021559381")]
-    [TypeLibTypeAttribute(((short)(4288)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     public interface IPTxShListColumns : System.Collections.IEnumerable
     {
         
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         [DispIdAttribute(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=1.0.3300.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-        [TypeLibFuncAttribute(((short)(64)))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
         new System.Collections.IEnumerator GetEnumerator();
         
         [DispIdAttribute(1)]
@@ -193,7 +193,7 @@ namespace welrelix.scpax.interop
         {
             [MethodImplAttribute(MethodImplOptions.InternalCall)]
             [DispIdAttribute(0)]
-            [TypeLibFuncAttribute(((short)(64)))]
+            [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
             [return: MarshalAs(UnmanagedType.Interface)]
             get;
         }
@@ -219,7 +219,7 @@ namespace welrelix.scpax.interop
     [ComImport()]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)]
     [GuidAttribute("C8E24C35-E2CA-11D1-81A0-000021559381")]
-    [TypeLibTypeAttribute(((short)(4224)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible)]
     public interface IPTxShListEvents
     {
         
