@@ -30,9 +30,9 @@ namespace welrelix.scpax
 		/// Handler lists for OnSelectionChanged, OnFormClose and OnFormShow, in that order. They
 		/// are changed only through the synchronized add and remove accessors below.
 		/// </summary>
-		private EventHandler cr;
-		private EventHandler cs;
-		private EventHandler ct;
+		private EventHandler onSelectionChanged;
+		private EventHandler onFormClose;
+		private EventHandler onFormShow;
 		/// <summary>
 		/// The string passed to the base constructor must match the CLSID in the class attribute.
 		/// It tells AxHost which control to create.
@@ -47,128 +47,128 @@ namespace welrelix.scpax
 		 public virtual System.Boolean  Executing { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("Executing", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.Executing; 
+				  return ocx.Executing; 
 			}
 		}
 		[ DispId(3) ,DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Int32  FormWidth { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormWidth", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.FormWidth; 
+				  return ocx.FormWidth; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormWidth", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.FormWidth = (System.Int32)value;
+					ocx.FormWidth = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(4)]
 		 public virtual System.Int32  FormHeight { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormHeight", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.FormHeight; 
+				  return ocx.FormHeight; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormHeight", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.FormHeight = (System.Int32)value;
+					ocx.FormHeight = value;
 			}
 		}
 		[ DispId(5) ,DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Int32  FormLeft { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormLeft", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.FormLeft; 
+				  return ocx.FormLeft; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormLeft", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.FormLeft = (System.Int32)value;
+					ocx.FormLeft = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(6)]
 		 public virtual System.Int32  FormTop { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormTop", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.FormTop; 
+				  return ocx.FormTop; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormTop", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.FormTop = (System.Int32)value;
+					ocx.FormTop = value;
 			}
 		}
 		[ DispId(7) ,DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Int32  FormWindowState { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormWindowState", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.FormWindowState; 
+				  return ocx.FormWindowState; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormWindowState", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.FormWindowState = (System.Int32)value;
+					ocx.FormWindowState = value;
 			}
 		}
 		[ DispId(8) ,DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.String  Title { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("Title", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.String ) ocx.Title; 
+				  return ocx.Title; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("Title", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.Title = (System.String)value;
+					ocx.Title = value;
 			}
 		}
 		[ DispId(9), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Boolean  OkEnabled { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OkEnabled", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.OkEnabled; 
+				  return ocx.OkEnabled; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OkEnabled", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.OkEnabled = (System.Boolean)value;
+					ocx.OkEnabled = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(10)]
 		 public virtual System.String  StatusText { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("StatusText", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.String ) ocx.StatusText; 
+				  return ocx.StatusText; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("StatusText", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.StatusText = (System.String)value;
+					ocx.StatusText = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(11)]
 		 public virtual System.String  SelectedPathName { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("SelectedPathName", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.String ) ocx.SelectedPathName; 
+				  return ocx.SelectedPathName; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("SelectedPathName", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.SelectedPathName = (System.String)value;
+					ocx.SelectedPathName = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), Browsable(false) ,DispId(12)]
 		 public virtual IPTxShFolder  SelectedFolder { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("SelectedFolder", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (IPTxShFolder ) ocx.SelectedFolder; 
+				  return ocx.SelectedFolder; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("SelectedFolder", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.SelectedFolder = (IPTxShFolder)value;
+					ocx.SelectedFolder = value;
 			}
 		}
 		[ Browsable(false), DispId(13), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual IPTxShFolder  BaseFolder { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("BaseFolder", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (IPTxShFolder ) ocx.BaseFolder; 
+				  return ocx.BaseFolder; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("BaseFolder", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.BaseFolder = (IPTxShFolder)value;
+					ocx.BaseFolder = value;
 			}
 		}
 		/// <summary>
@@ -179,117 +179,117 @@ namespace welrelix.scpax
 		 public virtual System.Int32  hWnd { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("hWnd", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.hWnd; 
+				  return ocx.hWnd; 
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(14)]
 		 public virtual System.Boolean  CreateDeleteButtons { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("CreateDeleteButtons", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.CreateDeleteButtons; 
+				  return ocx.CreateDeleteButtons; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("CreateDeleteButtons", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.CreateDeleteButtons = (System.Boolean)value;
+					ocx.CreateDeleteButtons = value;
 			}
 		}
 		[ DispId(15), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Boolean  ContextMenus { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ContextMenus", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.ContextMenus; 
+				  return ocx.ContextMenus; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ContextMenus", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.ContextMenus = (System.Boolean)value;
+					ocx.ContextMenus = value;
 			}
 		}
 		[ DispId(16), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Boolean  ReadOnly { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ReadOnly", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.ReadOnly; 
+				  return ocx.ReadOnly; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ReadOnly", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.ReadOnly = (System.Boolean)value;
+					ocx.ReadOnly = value;
 			}
 		}
 		[ DispId(17) ,DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Boolean  IncludeNonFolders { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("IncludeNonFolders", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.IncludeNonFolders; 
+				  return ocx.IncludeNonFolders; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("IncludeNonFolders", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.IncludeNonFolders = (System.Boolean)value;
+					ocx.IncludeNonFolders = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(18)]
 		 public virtual System.Boolean  OleDrag { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OleDrag", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.OleDrag; 
+				  return ocx.OleDrag; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OleDrag", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.OleDrag = (System.Boolean)value;
+					ocx.OleDrag = value;
 			}
 		}
 		[ DispId(19), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
 		 public virtual System.Boolean  OleDrop { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OleDrop", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.OleDrop; 
+				  return ocx.OleDrop; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OleDrop", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.OleDrop = (System.Boolean)value;
+					ocx.OleDrop = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(20)]
 		 public virtual System.Boolean  CreateFolderIcon { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("CreateFolderIcon", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.CreateFolderIcon; 
+				  return ocx.CreateFolderIcon; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("CreateFolderIcon", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.CreateFolderIcon = (System.Boolean)value;
+					ocx.CreateFolderIcon = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(21)]
 		 public virtual System.Boolean  DeleteFolderIcon { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("DeleteFolderIcon", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.DeleteFolderIcon; 
+				  return ocx.DeleteFolderIcon; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("DeleteFolderIcon", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.DeleteFolderIcon = (System.Boolean)value;
+					ocx.DeleteFolderIcon = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(22)]
 		 public virtual System.Boolean  VirtualFolders { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("VirtualFolders", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.VirtualFolders; 
+				  return ocx.VirtualFolders; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("VirtualFolders", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.VirtualFolders = (System.Boolean)value;
+					ocx.VirtualFolders = value;
 			}
 		}
 		[ DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden) ,DispId(23)]
 		 public virtual System.Boolean  ShowHidden { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ShowHidden", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Boolean ) ocx.ShowHidden; 
+				  return ocx.ShowHidden; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("ShowHidden", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.ShowHidden = (System.Boolean)value;
+					ocx.ShowHidden = value;
 			}
 		}
 		/// <summary>
@@ -300,11 +300,11 @@ namespace welrelix.scpax
 		 public virtual System.Int32  OwnerHWND { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OwnerHWND", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Int32 ) ocx.OwnerHWND; 
+				  return ocx.OwnerHWND; 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("OwnerHWND", AxHost.ActiveXInvokeKind.PropertySet);
-					ocx.OwnerHWND = (System.Int32)value;
+					ocx.OwnerHWND = value;
 			}
 		}
 		/// <summary>
@@ -315,7 +315,7 @@ namespace welrelix.scpax
 		 public virtual System.Drawing.Font  FormFont { 
 			get{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormFont", AxHost.ActiveXInvokeKind.PropertyGet);
-				  return (System.Drawing.Font ) GetFontFromIFont(ocx.FormFont); 
+				  return GetFontFromIFont(ocx.FormFont); 
 			}
 			set{
 				  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("FormFont", AxHost.ActiveXInvokeKind.PropertySet);
@@ -329,31 +329,31 @@ namespace welrelix.scpax
 		public event EventHandler OnSelectionChanged 	{ 
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add{
-				  cr = (EventHandler)System.Delegate.Combine( cr, value );
+				  onSelectionChanged = (EventHandler)System.Delegate.Combine( onSelectionChanged, value );
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove{
-				  cr = (EventHandler)System.Delegate.Remove( cr, value );
+				  onSelectionChanged = (EventHandler)System.Delegate.Remove( onSelectionChanged, value );
 			}
 		}
 		public event EventHandler OnFormClose 	{ 
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add{
-				  cs = (EventHandler)System.Delegate.Combine( cs, value );
+				  onFormClose = (EventHandler)System.Delegate.Combine( onFormClose, value );
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove{
-				  cs = (EventHandler)System.Delegate.Remove( cs, value );
+				  onFormClose = (EventHandler)System.Delegate.Remove( onFormClose, value );
 			}
 		}
 		public event EventHandler OnFormShow 	{ 
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			add{
-				  ct = (EventHandler)System.Delegate.Combine( ct, value );
+				  onFormShow = (EventHandler)System.Delegate.Combine( onFormShow, value );
 			}
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			remove{
-				  ct = (EventHandler)System.Delegate.Remove( ct, value );
+				  onFormShow = (EventHandler)System.Delegate.Remove( onFormShow, value );
 			}
 		}
 		/// <summary>
@@ -362,7 +362,7 @@ namespace welrelix.scpax
 		/// </summary>
 		public virtual  bool  CtlShow() {
 			  if ( ocx == null ) throw new AxHost.InvalidActiveXStateException("CtlShow", AxHost.ActiveXInvokeKind.MethodInvoke);
-				return (System.Boolean) ocx.Show();
+				return ocx.Show();
 		}
 		/// <summary>
 		/// Also registered as the about-box delegate in the constructor, so a designer's about-box
@@ -414,13 +414,13 @@ namespace welrelix.scpax
 		/// sender and arguments are passed on exactly as received.
 		/// </summary>
 		internal void RaiseOnOnSelectionChanged(object sender, EventArgs e){
-			if (cr != null) cr(sender,e);
+			if (onSelectionChanged != null) onSelectionChanged(sender,e);
 		}
 		internal void RaiseOnOnFormClose(object sender, EventArgs e){
-			if (cs != null) cs(sender,e);
+			if (onFormClose != null) onFormClose(sender,e);
 		}
 		internal void RaiseOnOnFormShow(object sender, EventArgs e){
-			if (ct != null) ct(sender,e);
+			if (onFormShow != null) onFormShow(sender,e);
 		}
 	}
 	/// <summary>
