@@ -14,7 +14,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ApplyFilter()
-        AxDorraFenShList1.FileFilter() = FileFilterEdit.Text
+        AxDorraFenShList1.FileFilter = FileFilterEdit.Text
     End Sub
 
     ''' <summary>
@@ -43,28 +43,28 @@ Partial Public Class Form1
         ' These indices must follow the designer's item order in ViewStyleCombo. An index of -1,
         ' or any other unmatched index, leaves the view style unchanged.
         Select Case ViewStyleCombo.SelectedIndex
-            Case 0 : AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsIcon
-            Case 1 : AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsSmallIcon
-            Case 2 : AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsList
-            Case 3 : AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsReport
-            Case 4 : AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsThumbnails
+            Case 0 : AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsIcon
+            Case 1 : AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsSmallIcon
+            Case 2 : AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsList
+            Case 3 : AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsReport
+            Case 4 : AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsThumbnails
         End Select
     End Sub
 
     Private Sub HotTrackCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HotTrackCheckbox.CheckedChanged
-        AxDorraFenShList1.HotTrack() = HotTrackCheckbox.Checked
+        AxDorraFenShList1.HotTrack = HotTrackCheckbox.Checked
     End Sub
 
     Private Sub MultiselectCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MultiselectCheckbox.CheckedChanged
-        AxDorraFenShList1.MultiSelect() = MultiselectCheckbox.Checked
+        AxDorraFenShList1.MultiSelect = MultiselectCheckbox.Checked
     End Sub
 
     Private Sub GridlinesCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridlinesCheckbox.CheckedChanged
-        AxDorraFenShList1.GridLines() = GridlinesCheckbox.Checked
+        AxDorraFenShList1.GridLines = GridlinesCheckbox.Checked
     End Sub
 
     Private Sub RowSelectCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RowSelectCheckbox.CheckedChanged
-        AxDorraFenShList1.RowSelect() = RowSelectCheckbox.Checked
+        AxDorraFenShList1.RowSelect = RowSelectCheckbox.Checked
     End Sub
 
     Private Sub AxDorraFenShList1_OnMouseUp(ByVal sender As Object, ByVal e As welrelix.scpax.IPTxShListEvents_OnMouseUpEvent) Handles AxDorraFenShList1.OnMouseUp
@@ -112,17 +112,17 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ViewMenuItem_Select(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViewMenuItem.Select
         ' Update the checkstate of the "View" items
-        IconsMenuItem.Checked() = AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsIcon
-        SmallIconsMenuItem.Checked() = AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsSmallIcon
-        ListMenuItem.Checked() = AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsList
-        ReportMenuItem.Checked() = AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsReport
-        ThumbnailsMenuItem.Checked() = AxDorraFenShList1.ViewStyle() = TPTxViewStyle.ptvsThumbnails
+        IconsMenuItem.Checked = AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsIcon
+        SmallIconsMenuItem.Checked = AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsSmallIcon
+        ListMenuItem.Checked = AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsList
+        ReportMenuItem.Checked = AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsReport
+        ThumbnailsMenuItem.Checked = AxDorraFenShList1.ViewStyle = TPTxViewStyle.ptvsThumbnails
     End Sub
 
     Private Sub ViewMenuItems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles IconsMenuItem.Click, SmallIconsMenuItem.Click, ListMenuItem.Click, ReportMenuItem.Click, ThumbnailsMenuItem.Click
         ' Changing SelectedIndex raises ViewStyleCombo_SelectedIndexChanged, and that handler is
         ' what actually applies the view style.
-        CType(sender, MenuItem).Checked() = True
+        CType(sender, MenuItem).Checked = True
 
         If sender.Equals(IconsMenuItem) Then
             ViewStyleCombo.SelectedIndex = 0
@@ -138,7 +138,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CheckBoxesCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxesCheckbox.CheckedChanged
-        AxDorraFenShList1.Checkboxes() = CheckBoxesCheckbox.Checked
+        AxDorraFenShList1.Checkboxes = CheckBoxesCheckbox.Checked
     End Sub
 
     Private Sub AxDorraFenShList1_OnFolderChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxDorraFenShList1.OnFolderChanged
