@@ -501,18 +501,18 @@ namespace ShellList_CSharp {
 		}
 
 		private void axDorraFenShList1_OnMouseUp(object sender, welrelix.scpax.IPTxShListEvents_OnMouseUpEvent e) {
-			bool nonFocus;
+			bool onWhitespace;
 			// A null hit counts as empty space; otherwise HitTestInfo decides whether the point
 			// lies outside every item.
 			if (axDorraFenShList1.HitTest(e.ax, e.ay) == null) {
-				nonFocus = true;
+				onWhitespace = true;
 			} else {
-				nonFocus = (axDorraFenShList1.HitTestInfo(e.ax, e.ay).Nowhere);
+				onWhitespace = (axDorraFenShList1.HitTestInfo(e.ax, e.ay).Nowhere);
 			}
 			if (e.aButton == 2) { // Right mouse button
 				// The whitespace menu appears only when the click hit no item and nothing is
 				// selected, so it never competes with an item's own handling.
-				if (nonFocus && ((object)axDorraFenShList1.Selected == null)) {
+				if (onWhitespace && (axDorraFenShList1.Selected == null)) {
 					// The event gives coordinates relative to the list control, while the menu is
 					// shown relative to the form, so the control's Left and Top are added. For
 					// example, a click at (40, 10) shows the menu at (48, 34) with the list at (8,
