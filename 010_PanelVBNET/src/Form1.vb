@@ -22,8 +22,8 @@ Public Class Form1
 
 	Private Sub NextFrame(ByVal aControl As welrelix.scpax.AxDorraFenGroup)
 		' Style 10 is treated as the last one, so the next click wraps back to style 0.
-		If aControl.FrameStyle = 10 Then
-			aControl.FrameStyle = CType(0, welrelix.scpax.interop.TPTxFrameStyle)
+		If aControl.FrameStyle = welrelix.scpax.interop.TPTxFrameStyle.ptfsVertEdge Then
+			aControl.FrameStyle = welrelix.scpax.interop.TPTxFrameStyle.ptfsNone
 		Else
 			aControl.FrameStyle = CType(aControl.FrameStyle + 1, welrelix.scpax.interop.TPTxFrameStyle)
 		End If
@@ -52,13 +52,13 @@ Public Class Form1
 
 	Private Sub AxDorraFenGroup1_OnMouseDown(ByVal sender As Object, ByVal e As welrelix.scpax.IPTxGroupEvents_OnMouseDownEvent) Handles AxDorraFenGroup1.OnMouseDown
 		' Only the right button, value 2, toggles the colour.
-		If (e.aButton = CType(2, Short)) Then
+		If (e.aButton = 2) Then
 			ToggleColor(AxDorraFenGroup1)
 		End If
 	End Sub
 
 	Private Sub AxDorraFenGroup2_OnMouseDown(ByVal sender As Object, ByVal e As welrelix.scpax.IPTxGroupEvents_OnMouseDownEvent) Handles AxDorraFenGroup2.OnMouseDown
-		If (e.aButton = CType(2, Short)) Then
+		If (e.aButton = 2) Then
 			ToggleColor(AxDorraFenGroup2)
 		End If
 	End Sub
