@@ -22,7 +22,7 @@ namespace Panel_CSharp
 
 	{
 
-		private const int LastFrameStyle = 10;
+		private const welrelix.scpax.interop.TPTxFrameStyle LastFrameStyle = welrelix.scpax.interop.TPTxFrameStyle.ptfsVertEdge;
 
 		private welrelix.scpax.AxDorraFenGroup axDorraFenGroup1;
 
@@ -210,11 +210,11 @@ namespace Panel_CSharp
 
 			// Styles cycle 0 to LastFrameStyle, so 9 becomes 10 and 10 wraps to 0. A style already
 			// above LastFrameStyle keeps climbing and never wraps.
-			if ((int)aControl.FrameStyle == LastFrameStyle)
+			if (aControl.FrameStyle == LastFrameStyle)
 
 			{
 
-				aControl.FrameStyle = 0;
+				aControl.FrameStyle = welrelix.scpax.interop.TPTxFrameStyle.ptfsNone;
 
 			}
 
@@ -222,7 +222,7 @@ namespace Panel_CSharp
 
 			{
 
-				aControl.FrameStyle = (welrelix.scpax.interop.TPTxFrameStyle)((int)aControl.FrameStyle+1);
+				aControl.FrameStyle = aControl.FrameStyle+1;
 
 			}
 
