@@ -269,7 +269,7 @@ namespace Filtering_CSharp
 		{
 			if(e.aAllowAdd&&this.filterNetworkCheckbox.Checked)
 				e.aAllowAdd = !(this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, 
-					TPTxCSIDL.csidlNetwork));;
+					TPTxCSIDL.csidlNetwork));
 
 			if(e.aAllowAdd&&this.filterMyComputerCheckbox.Checked)
 				e.aAllowAdd = !(this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, 
@@ -287,7 +287,7 @@ namespace Filtering_CSharp
 		{
 			if(!e.aCancel&&this.filterNetworkCheckbox.Checked)
 				e.aCancel = (this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, 
-					TPTxCSIDL.csidlNetwork));;
+					TPTxCSIDL.csidlNetwork));
 
 			if(!e.aCancel&&this.filterMyComputerCheckbox.Checked)
 				e.aCancel = (this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aNode.AbsoluteIdList, 
@@ -302,7 +302,7 @@ namespace Filtering_CSharp
 		{
 			if(!e.aCancel&&this.filterNetworkCheckbox.Checked)
 				e.aCancel = (this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, 
-					TPTxCSIDL.csidlNetwork));;
+					TPTxCSIDL.csidlNetwork));
 
 			if(!e.aCancel&&this.filterMyComputerCheckbox.Checked)
 				e.aCancel = (this.axDorraFenShUtils1.CSIDLEqualsIdList(e.aItem.AbsoluteIdList, 
