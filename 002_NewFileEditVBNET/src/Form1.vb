@@ -35,7 +35,7 @@ Partial Public Class Form1
 		Try
 
 			' Restored in the Finally block, even when file creation throws.
-			AxDorraFenShList1.DynamicRefresh = false 'stop editing
+			AxDorraFenShList1.DynamicRefresh = false 'stop dynamic refresh
 
 			' NOTE: We are assuming a file dir with no subdirs to traverse. In
 			' a 'real' app you'd do a recursive search. In any case there's no
@@ -59,7 +59,7 @@ Partial Public Class Form1
 
 			DirectCast(AxDorraFenShList1.GetOcx(), welrelix.scpax.interop.IPTxShList).Refresh()
 		Finally
-			AxDorraFenShList1.DynamicRefresh = true 'enable editing
+			AxDorraFenShList1.DynamicRefresh = true 'restore dynamic refresh
 		End Try
 	End Sub
 
