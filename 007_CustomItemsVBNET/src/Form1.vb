@@ -26,7 +26,7 @@ Public Class Form1
     ''' Checks if the desktop folder is currently showing (so we won't add our
     ''' custom item to the list).
     ''' </summary>
-    Private Function AxDorraFenShList1_IsShowingDesktopFolder() As Object
+    Private Function AxDorraFenShList1_IsShowingDesktopFolder() As Boolean
         Return AxDorraFenShList1.Folder.IdList = 0
     End Function 'AxDorraFenShList1_IsShowingDesktopFolder
 
