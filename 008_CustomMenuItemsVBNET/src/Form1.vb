@@ -52,15 +52,15 @@ Public Class Form1
         FAddToList1ItemId = e.aNextCustomMenuId
         FAddToList2ItemId = FAddToList1ItemId + 1
         Dim i As IPTxMenuItem
-        For Each i In DirectCast(e.aMenu, IPTxContextMenu).MenuItems
+        For Each i In e.aMenu.MenuItems
             ' Drops the standard Delete and Cut entries by command ID.
             If i.CommandId = DELETE_ID Or i.CommandId = CUT_ID Then
-                DirectCast(e.aMenu, IPTxContextMenu).MenuItems.DeleteItem(i.Position)
+                e.aMenu.MenuItems.DeleteItem(i.Position)
             End If
         Next
         ' Inserted at 0 before the separator goes to 1, so the custom submenu sits on top.
-        Dim LItem As IPTxMenuItem = DirectCast(e.aMenu, IPTxContextMenu).MenuItems.InsertItem(0, 0, "** Custom Items Live Here **")
-        DirectCast(e.aMenu, IPTxContextMenu).MenuItems.InsertItem(1, 0, "-")
+        Dim LItem As IPTxMenuItem = e.aMenu.MenuItems.InsertItem(0, 0, "** Custom Items Live Here **")
+        e.aMenu.MenuItems.InsertItem(1, 0, "-")
         LItem.Items.AppendItem(FAddToList1ItemId, "Add to List &1").DefaultItem = True
         LItem.Items.AppendItem(FAddToList2ItemId, "Add to List &2")
     End Sub
